@@ -27,7 +27,7 @@ Partial Class BGPrintReport
         Me.Label1 = New System.Windows.Forms.Label
         Me.PB_OK = New System.Windows.Forms.PictureBox
         Me.TT_BGPrintReport = New System.Windows.Forms.ToolTip(Me.components)
-        Me.ChartGroupComboBox1 = New Teldalor.ChartGroupComboBox
+        Me.ChartGroupComboBox1 = New Teldalor.BPChartGroupComboBox
         Me.BgDataCondition1 = New Teldalor.BGDataCondition
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
@@ -149,7 +149,7 @@ Partial Class BGPrintReport
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-    Friend WithEvents ChartGroupComboBox1 As Teldalor.ChartGroupComboBox
+    Friend WithEvents ChartGroupComboBox1 As Teldalor.BPChartGroupComboBox
     Friend WithEvents PB_OK As System.Windows.Forms.PictureBox
     Friend WithEvents TT_BGPrintReport As System.Windows.Forms.ToolTip
 End Class

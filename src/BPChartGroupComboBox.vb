@@ -45,7 +45,11 @@ Public Class BPChartGroupComboBox
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
     End Sub
 
+    ''' <summary>
+    ''' The glucose pages' grouping: date, time, weekday and slot (LanguageItem type chartgroup).
+    ''' </summary>
     Friend Sub addChartGroupData()
-        Throw New Exception("The method or operation is not implemented.")
+        addBPChartGroupData()
+        ComboBox1.DataSource = ChartGroupData.getLanguageItem("chartgroup", Lang)
     End Sub
 End Class

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports System.Data
 Imports System.Windows.Forms
 Public Class DBAccess_OleDB
-    Private conn As OleDbConnection
+    Protected conn As OleDbConnection
     Private connStr As String
     Private Shared iInstinct As Integer   '用來記錄被產生過幾個
 

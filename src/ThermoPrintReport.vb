@@ -1,0 +1,10 @@
+''' <summary>
+''' Placeholder page until its own issue is done.
+''' </summary>
+Public Class ThermoPrintReport
+    Inherits System.Windows.Forms.UserControl
+
+    Public Sub New(ByVal UserID As String)
+    End Sub
+
+End Class
