@@ -17,4 +17,13 @@ Public Module TestDb
         Next
     End Sub
 
+    ''' <summary>
+    ''' An OleDbCommand of the program's own (the stand-in in stubs/OleDb), whose Parameters the
+    ''' GetData methods take. The framework's type of the same name makes it ambiguous here, so it is
+    ''' made by name and used late bound.
+    ''' </summary>
+    Public Function NewCommand() As Object
+        Return GetType(GetData).Assembly.CreateInstance("System.Data.OleDb.OleDbCommand")
+    End Function
+
 End Module
