@@ -22,6 +22,7 @@ Public Class BGDataCondition
         SlotComboBox1.ComboBox1.DisplayMember = "LI_Context"
         SlotComboBox1.ComboBox1.ValueMember = "LI_Cde"
         RadioButton1.Text = MainForm.rm.GetString("RRange")
+        RadioButton2.Text = MainForm.rm.GetString("BGDataList_DataGridView_Date")
         Label3.Text = MainForm.rm.GetString("BGDataList_DataGridView_Slot")
         setTimeRange(ComboBox1, DTP_BGFrom, DTP_BGTo)
     End Sub

@@ -36,6 +36,8 @@ Public Class BPDataCondition
         ComboBox2.ValueMember = "LI_Cde"
         BpChartGroupComboBox1.addBPChartGroupData()
         RadioButton1.Text = MainForm.rm.GetString("RRange")
+        RadioButton2.Text = MainForm.rm.GetString("BGDataList_DataGridView_Date")
+        RadioButton3.Text = MainForm.rm.GetString("RAll")
         Label4.Text = MainForm.rm.GetString("DownLoad_DataGridView_Time")
         Label5.Text = MainForm.rm.GetString("Condition_CharGroup")
         DateTimePicker1.Value = Date.Today

@@ -697,6 +697,7 @@ Public Class DownLoadData
 
                             End Select
                             sValue = sValue & setKetoneDisplay(Convert.ToSingle(tempDT.Rows(i)("MValue1")))
+                            bShow = True
                         End If
                     Case "2"
                         sValue = MainForm.rm.GetString("SSys") & ":" & chFormValue_BP(Convert.ToSingle(tempDT.Rows(i)("MValue1")), RoundStatus) & " " & MainForm.rm.GetString("SDia") & ":" & chFormValue_BP(Convert.ToSingle(tempDT.Rows(i)("MValue2")), RoundStatus) & " " & MainForm.rm.GetString("SPulse") & ":" & tempDT.Rows(i)("MValue3")
