@@ -13,6 +13,8 @@ Public Module PublicFunction
         LowerSysTarget
         UpperDiaTarget
         LowerDiaTarget
+        UpperThermoTarget
+        LowerThermoTarget
     End Enum
 
     Public Enum UserDataType
@@ -181,12 +183,16 @@ Public Module PublicFunction
                 Return "UP_Sys_TargetL"
             Case TargetType.UpperDiaTarget
                 Return "UP_Dia_TargetU"
+            Case TargetType.UpperThermoTarget
+                Return "UP_ThermoTargetU"
+            Case TargetType.LowerThermoTarget
+                Return "UP_ThermoTargetL"
         End Select
         Return "UP_Dia_TargetL"
     End Function
 
     ''' <summary>
-    ''' The user's target as stored: glucose in mg/dL, pressure in mmHg.
+    ''' The user's target as stored: glucose in mg/dL, pressure in mmHg, temperature in °C.
     ''' </summary>
     Public Function getUserTarget(ByVal UserID As String, ByVal Target As TargetType) As Integer
         Return CInt(getUserValue(UserID, targetColumn(Target)))
