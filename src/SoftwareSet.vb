@@ -245,11 +245,14 @@ Public Class SoftwareSet
         ' a non-empty number, as PB_Save_Click checks.
         mysqlcmd.Parameters.AddWithValue("US_COM", If(CB_Auto.Checked = True, 0, Convert.ToInt32(TB_COM.Text)))
         mysqlcmd.Parameters.AddWithValue("US_BPUnit", CB_BPUnit.SelectedValue)
-        mysqlcmd.Parameters.AddWithValue("US_EARUnit", CB_EARUnit.SelectedValue)
+        ' AddUserSystemSet takes the thermometer unit last, EditUserSystemSet before the height unit.
+        If WType = SoftwareSetType.Edit Then mysqlcmd.Parameters.AddWithValue("US_EARUnit", CB_EARUnit.SelectedValue)
         mysqlcmd.Parameters.AddWithValue("US_HeightUnit", CB_HeightUnit.SelectedValue)
         mysqlcmd.Parameters.AddWithValue("US_WeightUnit", CB_WeightUnit.SelectedValue)
         If WType = SoftwareSetType.Edit Then
             mysqlcmd.Parameters.AddWithValue("US_AutoID", AutoID)
+        Else
+            mysqlcmd.Parameters.AddWithValue("US_EARUnit", CB_EARUnit.SelectedValue)
         End If
         Return mysqlcmd.Parameters
     End Function
