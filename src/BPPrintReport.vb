@@ -355,15 +355,15 @@ Public Class BPPrintReport
         If My.Settings.SBPUnit = 1 Then
             ' The parameter names, including the "Traget" spelling, are keys in the report
             ' definition. They must match it exactly or the report cannot find them.
-            tmpReportForm.SetParameterValue("Sys_LTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.UpperSysTarget)).ToString)
-            tmpReportForm.SetParameterValue("Sys_UTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.LowerSysTarget)).ToString)
-            tmpReportForm.SetParameterValue("Dia_LTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.UpperDiaTarget)).ToString)
-            tmpReportForm.SetParameterValue("Dia_UTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.LowerDiaTarget)).ToString)
+            tmpReportForm.SetParameterValue("Sys_LTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.LowerSysTarget)).ToString)
+            tmpReportForm.SetParameterValue("Sys_UTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.UpperSysTarget)).ToString)
+            tmpReportForm.SetParameterValue("Dia_LTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.LowerDiaTarget)).ToString)
+            tmpReportForm.SetParameterValue("Dia_UTraget", chFormValue_BP(getUserTarget(Me.UserID, TargetType.UpperDiaTarget)).ToString)
         Else
-            tmpReportForm.SetParameterValue("Sys_LTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.UpperSysTarget)).ToString)
-            tmpReportForm.SetParameterValue("Sys_UTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.LowerSysTarget)).ToString)
-            tmpReportForm.SetParameterValue("Dia_LTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.UpperDiaTarget)).ToString)
-            tmpReportForm.SetParameterValue("Dia_UTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.LowerDiaTarget)).ToString)
+            tmpReportForm.SetParameterValue("Sys_LTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.LowerSysTarget)).ToString)
+            tmpReportForm.SetParameterValue("Sys_UTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.UpperSysTarget)).ToString)
+            tmpReportForm.SetParameterValue("Dia_LTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.LowerDiaTarget)).ToString)
+            tmpReportForm.SetParameterValue("Dia_UTraget", chFormValue_BP(getUserTargetFloat(Me.UserID, TargetType.UpperDiaTarget)).ToString)
         End If
         tmpReportForm.SetParameterValue("BP_Unit", getGroupContext("en", "BPUnit", My.Settings.SBPUnit))
         ' The raw unit setting is also passed, separately from its display name.
