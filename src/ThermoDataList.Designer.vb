@@ -76,7 +76,7 @@ Partial Class ThermoDataList
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(0, 70, 139)
         Me.Label1.Location = New System.Drawing.Point(13, 502)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(15, 15)
@@ -93,7 +93,7 @@ Partial Class ThermoDataList
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(0, 70, 139)
         Me.Label2.Location = New System.Drawing.Point(13, 535)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(15, 15)
