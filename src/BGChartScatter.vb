@@ -9,7 +9,6 @@ Public Class BGChartScatter
     ''' Read once when the control is built, as on the other pages.
     ''' </summary>
     Dim Lang As String = getGroupContext("en", "Language", My.Settings.SLang)
-    Dim Group As GetData.ChartGroup
 
     Public Sub New(ByVal user As String)
         ' This call is required by the Windows Form Designer.
@@ -38,7 +37,7 @@ Public Class BGChartScatter
         Dim ToDate As Date = BgDataCondition1.DTP_BGTo.Value.Date
         Dim slot As Short = CShort(BgDataCondition1.SlotComboBox1.ComboBox1.SelectedValue)
         Dim code As Integer = CInt(ChartGroupComboBox1.ComboBox1.SelectedValue)
-        Group = If(code >= 2 AndAlso code <= 4, CType(code - 1, GetData.ChartGroup), GetData.ChartGroup.MDate)
+        Dim Group As GetData.ChartGroup = If(code >= 2 AndAlso code <= 4, CType(code - 1, GetData.ChartGroup), GetData.ChartGroup.MDate)
 
         BG_ScatterAVGChart1.clearData()
         BG_ScatterAVGChart1.YLabel = MainForm.rm.GetString("BG") & " (" & getGroupContext(Lang, "BGUnit", My.Settings.SBGUnit) & ")"
@@ -51,33 +50,11 @@ Public Class BGChartScatter
         BG_ScatterAVGChart1.PointSize = 2
         BG_ScatterAVGChart1.PointSize2 = 3
 
-        ' Groups skipped between two rows keep their place with an empty point (and a 0 average),
-        ' as in BGPrintReport.getChart, so each average stays over its readings.
-        Dim dt As DataTable = BGChartTable.getBGChartScatterData1(Group, FromDate, ToDate, Lang, slot, ifAll)
-        Dim last, x As Integer
-        For idx As Integer = 0 To dt.Rows.Count - 1
-            x = XCode(dt.Rows(idx).Item("XAis"))
-            If idx > 0 Then
-                For j As Integer = last + 1 To x - 1
-                    BG_ScatterAVGChart1.AddPoint(XText(j), "", 0)
-                Next
-            End If
-            BG_ScatterAVGChart1.AddPoint(XText(x), transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time")), _
-                                         chFormValue_BG(CSng(dt.Rows(idx).Item("MR_Value1")), getRoundStatus(dt.Rows(idx).Item("MR_MProjCode").ToString)))
-            last = x
-        Next
-        ' The averages come in the user's unit already.
-        Dim dt_avg As DataTable = BGChartTable.getBGChartScatterAVGData1(Group, FromDate, ToDate, Lang, slot, ifAll)
-        For idx As Integer = 0 To dt_avg.Rows.Count - 1
-            x = XCode(dt_avg.Rows(idx).Item("XAis"))
-            If idx > 0 Then
-                For j As Integer = last + 1 To x - 1
-                    BG_ScatterAVGChart1.AddAVGPoint(0)
-                Next
-            End If
-            BG_ScatterAVGChart1.AddAVGPoint(CSng(dt_avg.Rows(idx).Item("MR_Avg")))
-            last = x
-        Next
+        AddGroupPoints(BG_ScatterAVGChart1, Group, Lang, _
+                       BGChartTable.getBGChartScatterData1(Group, FromDate, ToDate, Lang, slot, ifAll), _
+                       Function(r) chFormValue_BG(CSng(r.Item("MR_Value1")), getRoundStatus(r.Item("MR_MProjCode").ToString)), _
+                       BGChartTable.getBGChartScatterAVGData1(Group, FromDate, ToDate, Lang, slot, ifAll), _
+                       Function(r) CSng(r.Item("MR_Avg")))
 
         If My.Settings.SBGUnit = 1 Then
             BG_ScatterAVGChart1.YUnitLabel = 20
@@ -93,9 +70,41 @@ Public Class BGChartScatter
     End Sub
 
     ''' <summary>
+    ''' Adds the readings of dt and the averages of dt_avg to Chart, each point labelled with its
+    ''' group. Groups skipped between two rows keep their place with an empty point (and a 0
+    ''' average), as in BGPrintReport.getChart, so each average stays over its readings. The
+    ''' thermometer chart plots through here as well.
+    ''' </summary>
+    Friend Shared Sub AddGroupPoints(ByVal Chart As ChartBox.BG_ScatterAVGChart, ByVal Group As GetData.ChartGroup, ByVal Lang As String, _
+                                     ByVal dt As DataTable, ByVal Value As Func(Of DataRow, Single), _
+                                     ByVal dt_avg As DataTable, ByVal AVGValue As Func(Of DataRow, Single))
+        Dim last, x As Integer
+        For idx As Integer = 0 To dt.Rows.Count - 1
+            x = XCode(Group, Lang, dt.Rows(idx).Item("XAis"))
+            If idx > 0 Then
+                For j As Integer = last + 1 To x - 1
+                    Chart.AddPoint(XText(Group, Lang, j), "", 0)
+                Next
+            End If
+            Chart.AddPoint(XText(Group, Lang, x), transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time")), Value(dt.Rows(idx)))
+            last = x
+        Next
+        For idx As Integer = 0 To dt_avg.Rows.Count - 1
+            x = XCode(Group, Lang, dt_avg.Rows(idx).Item("XAis"))
+            If idx > 0 Then
+                For j As Integer = last + 1 To x - 1
+                    Chart.AddAVGPoint(0)
+                Next
+            End If
+            Chart.AddAVGPoint(AVGValue(dt_avg.Rows(idx)))
+            last = x
+        Next
+    End Sub
+
+    ''' <summary>
     ''' A group key as a number counting the chart's places: days, hours, weekday or slot codes.
     ''' </summary>
-    Private Function XCode(ByVal XAis As Object) As Integer
+    Private Shared Function XCode(ByVal Group As GetData.ChartGroup, ByVal Lang As String, ByVal XAis As Object) As Integer
         Select Case Group
             Case GetData.ChartGroup.MDate
                 Return CInt(CDate(XAis).Date.ToOADate)
@@ -107,7 +116,7 @@ Public Class BGChartScatter
         Return getGroupCde(Lang, "slot", XAis.ToString)
     End Function
 
-    Private Function XText(ByVal Code As Integer) As String
+    Private Shared Function XText(ByVal Group As GetData.ChartGroup, ByVal Lang As String, ByVal Code As Integer) As String
         Select Case Group
             Case GetData.ChartGroup.MDate
                 Return transOSDate(Date.FromOADate(Code))

@@ -46,82 +46,16 @@ Public Class ThermoChartScatter
 
         Chart.YLabel = MainForm.Default.rm.GetString("Thermo") & _
         " (" & getGroupContext("en", "ThermoUnit", My.Settings.SThermoUnit) & ")"
-        Dim dt As DataTable
-        Dim dt_avg As DataTable
         ' Readings are stored in tenths of a degree Celsius.
-        Select Case Group
-            Case 3
-                Chart.XLabel = getGroupContext(Lang, "BPChartGroup", 3)
-                dt = ThermoChartTable.getThermoChartScatterData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                ' Missing weekdays between two rows get empty points, so each day keeps its place.
-                For idx As Integer = 0 To dt.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To getGroupCde(Lang, "WeekDayName", dt.Rows(idx).Item("XAis").ToString) - getGroupCde(Lang, "WeekDayName", dt.Rows(idx - 1).Item("XAis").ToString) - 1
-                            Chart.AddPoint(getGroupContext(Lang, "WeekDayName", getGroupCde(Lang, "WeekDayName", dt.Rows(idx - 1).Item("XAis").ToString) + j), "", 0)
-                        Next
-                    End If
-                    Chart.AddPoint(dt.Rows(idx).Item("XAis").ToString, _
-                                                 transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time")), _
-                                                 ThermoValueTransfer(CSng(dt.Rows(idx).Item("MR_Value1")) / 10))
-                Next
-                dt_avg = ThermoChartTable.getThermoChartScatterAVGData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                For idx As Integer = 0 To dt_avg.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To getGroupCde(Lang, "WeekDayName", dt_avg.Rows(idx).Item("XAis").ToString) - getGroupCde(Lang, "WeekDayName", dt_avg.Rows(idx - 1).Item("XAis").ToString) - 1
-                            Chart.AddAVGPoint(0)
-                        Next
-                    End If
-                    Chart.AddAVGPoint(ThermoValueTransfer(CSng(dt_avg.Rows(idx).Item("MR_Avg")) / 10))
-                Next
-
-            Case 2
-                Chart.XLabel = getGroupContext(Lang, "BPChartGroup", 2)
-                dt = ThermoChartTable.getThermoChartScatterData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                ' Missing hours between two rows get empty points labelled with the hour.
-                For idx As Integer = 0 To dt.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To CInt(dt.Rows(idx).Item("XAis")) - CInt(dt.Rows(idx - 1).Item("XAis")) - 1
-                            Chart.AddPoint(CStr(CInt(dt.Rows(idx - 1).Item("XAis")) + j), "", 0)
-                        Next
-                    End If
-                    Chart.AddPoint(dt.Rows(idx).Item("XAis").ToString, _
-                                                 transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time")), _
-                                                 ThermoValueTransfer(CSng(dt.Rows(idx).Item("MR_Value1")) / 10))
-                Next
-                dt_avg = ThermoChartTable.getThermoChartScatterAVGData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                For idx As Integer = 0 To dt_avg.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To CInt(dt_avg.Rows(idx).Item("XAis")) - CInt(dt_avg.Rows(idx - 1).Item("XAis")) - 1
-                            Chart.AddAVGPoint(0)
-                        Next
-                    End If
-                    Chart.AddAVGPoint(ThermoValueTransfer(CSng(dt_avg.Rows(idx).Item("MR_Avg")) / 10))
-                Next
-
-            Case 1
-                Chart.XLabel = getGroupContext(Lang, "BPChartGroup", 1)
-                dt = ThermoChartTable.getThermoChartScatterData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                ' Missing days between two rows get empty points labelled with the date.
-                For idx As Integer = 0 To dt.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To DateDiff(DateInterval.Day, CDate(dt.Rows(idx - 1).Item("XAis")), CDate(dt.Rows(idx).Item("XAis"))) - 1
-                            Chart.AddPoint(transOSDate(DateAdd(DateInterval.Day, j, CDate(dt.Rows(idx - 1).Item("XAis")))), "", 0)
-                        Next
-                    End If
-                    Chart.AddPoint(transOSDate(dt.Rows(idx).Item("XAis")), _
-                                                 transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time")), _
-                                                 ThermoValueTransfer(CSng(dt.Rows(idx).Item("MR_Value1")) / 10))
-                Next
-                dt_avg = ThermoChartTable.getThermoChartScatterAVGData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
-                For idx As Integer = 0 To dt_avg.Rows.Count - 1
-                    If idx > 0 Then
-                        For j As Integer = 1 To DateDiff(DateInterval.Day, CDate(dt_avg.Rows(idx - 1).Item("XAis")), CDate(dt_avg.Rows(idx).Item("XAis"))) - 1
-                            Chart.AddAVGPoint(0)
-                        Next
-                    End If
-                    Chart.AddAVGPoint(ThermoValueTransfer(CSng(dt_avg.Rows(idx).Item("MR_Avg")) / 10))
-                Next
-        End Select
+        If Group >= 1 AndAlso Group <= 3 Then
+            Dim ChartGroup As GetData.ChartGroup = CType(Group - 1, GetData.ChartGroup)
+            Chart.XLabel = getGroupContext(Lang, "BPChartGroup", Group)
+            BGChartScatter.AddGroupPoints(Chart, ChartGroup, Lang, _
+                ThermoChartTable.getThermoChartScatterData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue), _
+                Function(r) ThermoValueTransfer(CSng(r.Item("MR_Value1")) / 10), _
+                ThermoChartTable.getThermoChartScatterAVGData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue), _
+                Function(r) ThermoValueTransfer(CSng(r.Item("MR_Avg")) / 10))
+        End If
 
         ' Grid lines every 0.5 °C or 1 °F, with a margin of 1 °C or 2 °F around the values.
         If My.Settings.SThermoUnit = 1 Then
