@@ -4,7 +4,6 @@
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbCommand
-        Implements Global.System.IDisposable
 
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
@@ -56,9 +55,6 @@ Namespace Global.System.Data.OleDb
             Next
             Return cmd
         End Function
-
-        Public Sub Dispose() Implements Global.System.IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class OleDbParameter

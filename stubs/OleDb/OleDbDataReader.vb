@@ -4,7 +4,6 @@
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataReader
-        Implements Global.System.IDisposable
 
         Private ReadOnly Table As DataTable
         Private Row As Integer = -1
@@ -18,30 +17,6 @@ Namespace Global.System.Data.OleDb
             Return Row < Table.Rows.Count
         End Function
 
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return Table.Rows.Count > 0
-            End Get
-        End Property
-
-        Public ReadOnly Property FieldCount As Integer
-            Get
-                Return Table.Columns.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal i As Integer) As Object
-            Get
-                Return Table.Rows(Row)(i)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal name As String) As Object
-            Get
-                Return Table.Rows(Row)(name)
-            End Get
-        End Property
-
         Public Function GetValue(ByVal i As Integer) As Object
             Return Table.Rows(Row)(i)
         End Function
@@ -54,19 +29,6 @@ Namespace Global.System.Data.OleDb
             Return CBool(Table.Rows(Row)(i))
         End Function
 
-        Public Function GetInt32(ByVal i As Integer) As Integer
-            Return CInt(Table.Rows(Row)(i))
-        End Function
-
-        Public Function IsDBNull(ByVal i As Integer) As Boolean
-            Return Table.Rows(Row).IsNull(i)
-        End Function
-
-        Public Sub Close()
-        End Sub
-
-        Public Sub Dispose() Implements Global.System.IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class OleDbDataAdapter
