@@ -117,4 +117,19 @@ Public Class BGTests
         Assert.Equal(10.0!, CSng(avg.Rows(1)("MR_Avg")))
     End Sub
 
+    ''' <summary>
+    ''' The chart's averages with one slot chosen: its SQL reads "MR_Slot =1and MR_Value1", a number
+    ''' followed straight by a word, which Jet takes as the number and then the word.
+    ''' </summary>
+    <Fact>
+    Public Sub ChartAveragesKeepOnlyTheChosenSlot()
+        AddReading(#12/14/2026 7:30:00 AM#, 98, 1)
+        AddReading(#12/13/2026 7:00:00 PM#, 214, 6)
+        AddReading(#12/13/2026 12:00:00 PM#, 143, 3)
+        AddReading(#12/12/2026 7:30:00 AM#, 61, 1)
+        Dim avg As DataTable = New GetData("U1").getBGChartScatterAVGData1(GetData.ChartGroup.MSlot, #12/1/2026#, #12/31/2026#, "en", 1, False)
+        Assert.Equal({"Before breakfast"}, avg.Rows.Cast(Of DataRow).Select(Function(r) r("XAis").ToString))
+        Assert.Equal(79.5!, CSng(avg.Rows(0)("MR_Avg")))
+    End Sub
+
 End Class

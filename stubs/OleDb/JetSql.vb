@@ -32,12 +32,14 @@ Namespace Global.System.Data.OleDb
         ''' <summary>
         ''' Rewrites Jet SQL for SQLite and counts its placeholders: #y/m/d# literals and quoted
         ''' date-times in the current culture's general form (as VB writes a Date into a string)
-        ''' become Stamp text, IsNull( becomes JetIsNull( (ISNULL is an operator in SQLite), and each
-        ''' @name or ? becomes @p0, @p1 ... in order. Other quoted text is left as it is.
+        ''' become Stamp text, IsNull( becomes JetIsNull( (ISNULL is an operator in SQLite), each
+        ''' @name or ? becomes @p0, @p1 ... in order, and a number followed straight by a word gets a
+        ''' space between them (Jet reads "=1and" as "=1 and"; SQLite refuses it). Other quoted text
+        ''' is left as it is.
         ''' </summary>
         Friend Shared Function Translate(ByVal sql As String, ByRef count As Integer) As String
             Dim n As Integer = 0
-            Dim result As String = Text.RegularExpressions.Regex.Replace(sql, "'(?:[^']|'')*'|#[^#]*#|@\w+|\?|\bIsNull\s*\(",
+            Dim result As String = Text.RegularExpressions.Regex.Replace(sql, "'(?:[^']|'')*'|#[^#]*#|@\w+|\?|\bIsNull\s*\(|\b\d+(?=[a-z_])",
                 Function(m As Text.RegularExpressions.Match) As String
                     Dim t As String = m.Value
                     Dim d As DateTime
@@ -49,6 +51,8 @@ Namespace Global.System.Data.OleDb
                     ElseIf t.StartsWith("@") OrElse t = "?" Then
                         n += 1
                         Return "@p" & (n - 1)
+                    ElseIf Char.IsDigit(t(0)) Then
+                        Return t & " "
                     End If
                     Return "JetIsNull("
                 End Function, Text.RegularExpressions.RegexOptions.IgnoreCase)
