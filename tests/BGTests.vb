@@ -119,7 +119,8 @@ Public Class BGTests
 
     ''' <summary>
     ''' The chart's averages with one slot chosen: its SQL reads "MR_Slot =1and MR_Value1", a number
-    ''' followed straight by a word, which Jet takes as the number and then the word.
+    ''' followed straight by a word, which Jet takes as the number and then the word. Where the stand-in
+    ''' refuses it, GetData waits at its error message and the time limit in .ci/run ends the run as failed.
     ''' </summary>
     <Fact>
     Public Sub ChartAveragesKeepOnlyTheChosenSlot()
