@@ -305,7 +305,8 @@ Public Class BGPrintReport
         ds.Tables.Add("Images")
         ds.Tables(0).Columns.Add("img", Type.GetType("System.Byte[]"))
         Dim dr1 As DataRow = ds.Tables(0).NewRow
-        dr1(0) = getChart()
+        ' A failed chart (Nothing) leaves the image DBNull, as the row takes no Nothing.
+        dr1(0) = If(CObj(getChart()), DBNull.Value)
         ds.Tables(0).Rows.Add(dr1)
 
         ' DataResult's columns are filled by position from getBGReportData, so that query must
@@ -529,6 +530,8 @@ Public Class BGPrintReport
         Dim printview1 As New ReportViewForm(Report1)
         ' ShowDialog blocks until the viewer closes, and focus then returns to PB_OK.
         printview1.ShowDialog()
+        printview1.Dispose()
+        Report1.Dispose()
         Me.PB_OK.Focus() 'set focus
     End Sub
 

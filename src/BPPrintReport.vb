@@ -252,8 +252,8 @@ Public Class BPPrintReport
             testGraph = Nothing
             Return tmp
         Catch ex As Exception
-            ' The report is still built when the chart fails, using the Nothing returned here as
-            ' its image.
+            ' The report is still built when the chart fails, with no image: PB_OK_Click puts
+            ' DBNull in place of the Nothing returned here.
             MessageBox.Show(ex.Message)
             Return Nothing
         End Try
@@ -273,7 +273,7 @@ Public Class BPPrintReport
         DataResult.Tables(0).Columns.Add("img", Type.GetType("System.Byte[]"))
         ' A single row holds the chart image for the report.
         Dim datarow2 As DataRow = DataResult.Tables(0).NewRow
-        datarow2(0) = getChart()
+        datarow2(0) = If(CObj(getChart()), DBNull.Value)
         DataResult.Tables(0).Rows.Add(datarow2)
 
         DataResult.Tables.Add("DataResult")
@@ -480,6 +480,8 @@ Public Class BPPrintReport
         Dim tmpReportViewForm As ReportViewForm = New ReportViewForm(tmpReportForm)
         ' ShowDialog blocks until the viewer closes, and then focus returns to the button.
         tmpReportViewForm.ShowDialog()
+        tmpReportViewForm.Dispose()
+        tmpReportForm.Dispose()
         Me.PB_OK.Focus()
     End Sub
 

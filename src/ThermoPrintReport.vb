@@ -73,7 +73,7 @@ Public Class ThermoPrintReport
         DataResult.Tables.Add("Images")
         DataResult.Tables(0).Columns.Add("img", Type.GetType("System.Byte[]"))
         Dim datarow2 As DataRow = DataResult.Tables(0).NewRow
-        datarow2(0) = getChart()
+        datarow2(0) = If(CObj(getChart()), DBNull.Value)
         DataResult.Tables(0).Rows.Add(datarow2)
 
         ' The columns of getThermoReportData, in its order, as shown text.
@@ -173,6 +173,8 @@ Public Class ThermoPrintReport
         Me.Cursor = Cursors.Default
         Dim tmpReportViewForm As ReportViewForm = New ReportViewForm(tmpReportForm)
         tmpReportViewForm.ShowDialog()
+        tmpReportViewForm.Dispose()
+        tmpReportForm.Dispose()
         Me.PB_OK.Focus()
     End Sub
 
