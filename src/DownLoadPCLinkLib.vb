@@ -121,10 +121,8 @@ Public Class DownLoadPCLinkLib
                             myConn = New TeldaLor.PcLink.Connection.SiliconLabHIDConnection(MeterVID, MeterPID, 9600)
                             myMeter = New TeldaLor.PcLink.Meter.Td4222(myConn, 1, 50, 1000, 1)
                             Try
+                                ' Connect returning False or throwing marks this fallback as failed.
                                 bIsConnected = myMeter.Connect
-                                ' The return value of Connect is overwritten. Only an exception
-                                ' marks this fallback as failed.
-                                bIsConnected = True
                             Catch
                                 bIsConnected = False
                                 myConn.DisconnectMeter()
@@ -309,7 +307,6 @@ Public Class DownLoadPCLinkLib
                             myMeter = New TeldaLor.PcLink.Meter.Td4222(myRSConn, 1, 50, 1000, 1)
                             Try
                                 bIsConnected = myMeter.Connect
-                                bIsConnected = True
                             Catch
                                 bIsConnected = False
                                 myRSConn.DisconnectMeter()
@@ -516,16 +513,20 @@ Public Class DownLoadPCLinkLib
                 hasDoubleUser = True
                 RecordAmount_U1 = myMeter.GetRecordAmount(Record.MeterUserNo.User_1)
                 RecordAmount_U2 = myMeter.GetRecordAmount(Record.MeterUserNo.User_2)
+                ' A count of 65535 marks that user's memory as empty.
+                If RecordAmount_U1 = 65535 Then RecordAmount_U1 = 0
+                If RecordAmount_U2 = 65535 Then RecordAmount_U2 = 0
                 RecordAmount = RecordAmount_U1 + RecordAmount_U2
-                ' A count of 0 or 65535 is treated as an empty memory. These returns happen before
-                ' disConnect, so the meter is left connected and the progress form was never
-                ' shown.
+                ' A count of 0 or 65535 is treated as an empty memory. These returns close the meter
+                ' session as the end of a download does; the progress form was never shown.
                 If RecordAmount = 0 Or RecordAmount = 65535 Then
                     MsgBox(MainForm.Default.rm.GetString("Msg_NoDataInMeter"), , MainForm.Default.rm.GetString("FormTitle"))
+                    disConnect()
                     Return Nothing
                 Else
                     If RecordAmount < 0 Then
                         MsgBox(MainForm.Default.rm.GetString("Msg_DllError"), , MainForm.Default.rm.GetString("FormTitle"))
+                        disConnect()
                         Return Nothing
                     Else
                         ' Each user is capped at N separately, so up to 2N rows can come back. For
@@ -662,10 +663,12 @@ Public Class DownLoadPCLinkLib
 
                 If RecordAmount = 0 Or RecordAmount = 65535 Then
                     MsgBox(MainForm.Default.rm.GetString("Msg_NoDataInMeter"), , MainForm.Default.rm.GetString("FormTitle"))
+                    disConnect()
                     Return Nothing
                 End If
                 If RecordAmount < 0 Then
                     MsgBox(MainForm.Default.rm.GetString("Msg_DllError"), , MainForm.Default.rm.GetString("FormTitle"))
+                    disConnect()
                     Return Nothing
                 End If
 
@@ -905,9 +908,8 @@ Public Class DownLoadPCLinkLib
                     Else
                         connected = myRSConn.ConnectMeter()
                         If connected = True Then
-                            ' The stored rate is the enum value at position i in Enum.GetValues
-                            ' order, which sorts by underlying value.
-                            connectBaudRateType = arrBg(i)
+                            ' The rate that connected is kept for the 4243 serial branch.
+                            connectBaudRateType = bRType
                             Exit For
                         End If
                     End If
