@@ -101,9 +101,8 @@ Public Class DBAccess_OleDB
             Dim req As String = ""
             If conn.State <> ConnectionState.Open Then conn.Open()
             Dim cmd As New OleDbCommand(SQL, conn)
-            ' No rows gives Nothing here, so ToString throws and the call returns Nothing after
-            ' the message.
-            req = cmd.ExecuteScalar.ToString()
+            ' No rows gives Nothing here, and a Null field DBNull: both come back as "".
+            req = Convert.ToString(cmd.ExecuteScalar())
             Return req
         Catch ex As Exception
             MsgBox("OleDB:" & ex.Message, MsgBoxStyle.Critical, MainForm.Default.rm.GetString("FormTitle"))
@@ -112,8 +111,9 @@ Public Class DBAccess_OleDB
     End Function
     ''清除OLEDB
     Public Sub ClearConnect()
-        ' Only drops the shared reference; instances already built keep their open connection, and
-        ' the next New connects to its own database name.
+        ' Closes the shared connection and drops it; instances already built reopen it when they
+        ' next run a command, and the next New connects to its own database name.
+        If defaultinstinct IsNot Nothing Then defaultinstinct.Close()
         defaultinstinct = Nothing
     End Sub
 

@@ -121,6 +121,7 @@ Public Class DownLoadData
                 If DR1.Read Then
                     iCount = Convert.ToInt16(DR1.GetValue(0))
                 End If
+                DR1.Close()
 
                 If iCount > 0 Then
                     Return True
@@ -149,6 +150,7 @@ Public Class DownLoadData
                 If DR1.Read Then
                     iCount = Convert.ToInt16(DR1.GetValue(0))
                 End If
+                DR1.Close()
 
                 If iCount > 0 Then
                     Return True
@@ -165,6 +167,7 @@ Public Class DownLoadData
                 If DR1.Read Then
                     iCount = Convert.ToInt16(DR1.GetValue(0))
                 End If
+                DR1.Close()
 
                 If iCount > 0 Then
                     Return True

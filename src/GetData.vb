@@ -1020,7 +1020,7 @@ Public Class GetData
             End If
             ' Readings below 20 or above 600 are left out of the averages, as in
             ' getBGChartScatterData1 and getBGReportSTData.
-            sCndStr &= "and MR_Value1 >= 20 and MR_Value1 <= 600"
+            sCndStr &= " and MR_Value1 >= 20 and MR_Value1 <= 600"
             ' The average is taken in code, after every reading has passed through chFormValue_BG
             ' with the rounding status of its own MR_MProjCode. An SQL AVG would average the
             ' stored values instead.
@@ -1553,6 +1553,7 @@ Public Class GetData
             If MRdr.Read Then
                 MRCou = Convert.ToInt16(MRdr.GetValue(0))
             End If
+            MRdr.Close()
             If MRCou > 0 Then
                 Return True
             Else

@@ -100,6 +100,8 @@ Public Class MeterTests
         Assert.Equal({2, 6, 6, 3}, saved.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("MR_Slot"))))
         Assert.Equal("07", saved.Rows(3)("MR_BGType").ToString)
         Assert.Equal("TD4225", saved.Rows(0)("MR_MProjCode").ToString)
+        ' No reading under that number: an empty code, not the database error box.
+        Assert.Equal("", New GetData("U1").getMProjCode("0"))
     End Sub
 
     <Fact>

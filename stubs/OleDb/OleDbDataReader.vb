@@ -29,6 +29,10 @@ Namespace Global.System.Data.OleDb
             Return CBool(Table.Rows(Row)(i))
         End Function
 
+        ''' <summary>Holds nothing open: the rows were read when the reader was made.</summary>
+        Public Sub Close()
+        End Sub
+
     End Class
 
     Public Class OleDbDataAdapter
