@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Two-tab screen: one tab clears stored readings (Panel1, then Panel3), the other sets the meter
 ''' clock (Panel2, Panel6, then Panel4). Each tab has its own meter combo and port box, but both
-''' tabs share DLHID, isHID and bMultiUser.
+''' tabs share DLHID, isHID and bMultiUser; each tab's step 3 takes back the link of its own step 2.
 ''' </summary>
 Public Class MeterSet
     Dim Lang As String = "en"
@@ -15,6 +15,11 @@ Public Class MeterSet
     ''' </summary>
     Dim DLHID As DownLoadPCLinkLib
     Dim isHID As Boolean
+    ' Each tab's link and link type as its step 2 left them; its step 3 takes them back.
+    Dim ClearDLHID As DownLoadPCLinkLib
+    Dim ClearIsHID As Boolean
+    Dim TimeDLHID As DownLoadPCLinkLib
+    Dim TimeIsHID As Boolean
 
 
     ''' <summary>
@@ -268,6 +273,8 @@ Public Class MeterSet
 
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End If
+        ClearDLHID = DLHID
+        ClearIsHID = isHID
     End Sub
 
     Private Sub TabPage2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
@@ -283,6 +290,8 @@ Public Class MeterSet
         Dim ret As MsgBoxResult = MsgBox(MainForm.rm.GetString("ClearData_Comfirm"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, MainForm.rm.GetString("FormTitle"))
 
         If ret = MsgBoxResult.Yes Then
+            DLHID = ClearDLHID
+            isHID = ClearIsHID
             If bMultiUser Then
                 Dim GD As New GetData
                 Dim dtUn As DataTable = GD.GetUserNo(UserID)
@@ -370,13 +379,14 @@ Public Class MeterSet
 
     ''' <summary>
     ''' Looks the meter up by its display text. It updates the notices and Next buttons of both
-    ''' tabs, not only the set-time tab.
+    ''' tabs, not only the set-time tab; the clear tab's, and bMultiUser, follow the clear tab's
+    ''' own meter.
     ''' </summary>
     Private Sub TCB_Meter_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim GD As New GetData()
         Dim nMeterID As String = GD.getMeterID(TCB_Meter.Text)
 
-        If GD.getMeterUserNo(nMeterID) > 1 Then
+        If GD.getMeterUserNo(GD.getMeterID(CB_Meter.Text)) > 1 Then
             bMultiUser = True
         Else
             bMultiUser = False
@@ -392,7 +402,7 @@ Public Class MeterSet
             TPB_Next.Visible = False
         End If
 
-        If PublicFunction.IfOfferClearData(nMeterID) Then
+        If PublicFunction.IfOfferClearData(GD.getMeterID(CB_Meter.Text)) Then
             label8.Text = ""
             label8.Visible = False
             PB_Next.Visible = True
@@ -437,6 +447,8 @@ Public Class MeterSet
         Dim min As Int16
         Dim metertime As DateTime
         Dim Result As Boolean = False
+        DLHID = TimeDLHID
+        isHID = TimeIsHID
         ' With the system option, the PC's current local time is sent to the meter.
         If RB_SysTime.Checked = True Then
             year = Convert.ToInt16(Today.Year)
@@ -452,8 +464,7 @@ Public Class MeterSet
             hour = Convert.ToInt16(DTP_Time.Value.Hour)
             min = Convert.ToInt16(DTP_Time.Value.Minute)
             ' The typed time joins the picked date with the picked time, seconds included.
-            ' Convert.ToDateTime parses the result with the current culture.
-            metertime = Convert.ToDateTime((DTP_Date.Value.Year.ToString & "/") & (DTP_Date.Value.Month.ToString & "/") & (DTP_Date.Value.Day.ToString & " ") & (DTP_Time.Value.Hour.ToString & ":") & (DTP_Time.Value.Minute.ToString & ":") & (DTP_Time.Value.Second.ToString))
+            metertime = New DateTime(DTP_Date.Value.Year, DTP_Date.Value.Month, DTP_Date.Value.Day, DTP_Time.Value.Hour, DTP_Time.Value.Minute, DTP_Time.Value.Second)
         End If
         ' Both branches do the same work; isHID is passed to ComWithMeter to choose the link type.
         ' The link is closed on every outcome.
@@ -695,6 +706,8 @@ Public Class MeterSet
             End If
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End If
+        TimeDLHID = DLHID
+        TimeIsHID = isHID
     End Sub
 
     Private Sub Lab_Step1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
