@@ -699,6 +699,11 @@ Public Class MainForm
         Label3.ForeColor = Color.LightYellow
     End Sub
 
+    ' A page taken out of Panel2 is never shown again, so it is disposed with its controls.
+    Private Sub Panel2_ControlRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Panel2.ControlRemoved
+        e.Control.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Clips the borderless window to a rounded rectangle with a 37 px arc at each corner, drawn
     ''' clockwise from the top left. The shape is built from the size at load time and is not
@@ -751,6 +756,7 @@ Public Class MainForm
                 iMaxWidth = CInt(Fix(s.Width))
             End If
         Next
+        g.Dispose()
 
         ' The drop-down is never narrower than the combo itself and gets 5 px of padding.
         CBox_UserName.DropDownWidth = CBox_UserName.Width

@@ -277,9 +277,10 @@ Public Class SoftwareSet
         If TB_COM.Text.Trim = "" Then
             MsgBox(MainForm.rm.GetString("Msg_NotEmpty"),, MainForm.rm.GetString("FormTitle"))
         Else
-            ' Accepts ports 1 to 99; "0" and "00" are rejected. With auto linking on, TB_COM holds
-            ' "0" and skips this check.
-            If CB_Auto.Checked = False AndAlso (Convert.ToInt32(TB_COM.Text) <= 0 Or Convert.ToInt32(TB_COM.Text) > 99) Then
+            ' Accepts ports 1 to 99; "0", "00" and text that is no number are rejected. With auto
+            ' linking on, TB_COM holds "0" and skips this check.
+            Dim port As Integer
+            If CB_Auto.Checked = False AndAlso (Not Integer.TryParse(TB_COM.Text, port) OrElse port <= 0 OrElse port > 99) Then
                 MsgBox(MainForm.rm.GetString("Msg_ComportNum"),, MainForm.rm.GetString("FormTitle"))
             Else
                 Dim DB As GetData
@@ -437,6 +438,7 @@ Public Class SoftwareSet
                 cb_UserNo.Enabled = False
                 bMultiUser = False
             End If
+            If PB_MeterPicture.Image IsNot Nothing Then PB_MeterPicture.Image.Dispose()
             PB_MeterPicture.Image = Image.FromFile("image\" & mhd.getMeterName(Convert.ToInt32(CB_Meter.SelectedIndex + 1)) & ".jpg")
         Catch
             PB_MeterPicture.Image = Nothing
