@@ -62,6 +62,12 @@ Public Class AddNewUser
             MsgBox(MainForm.rm.GetString("Msg_NotEmpty"),, MainForm.rm.GetString("FormTitle"))
             Return
         End If
+        ' The port rule of the settings page's own save: 1 to 99 unless it is found automatically.
+        Dim port As Integer
+        If Not SS.CB_Auto.Checked AndAlso (Not Integer.TryParse(SS.TB_COM.Text, port) OrElse port <= 0 OrElse port > 99) Then
+            MsgBox(MainForm.rm.GetString("Msg_ComportNum"),, MainForm.rm.GetString("FormTitle"))
+            Return
+        End If
         My.Settings.SLang = Convert.ToInt32(SS.CB_Language.SelectedValue)
         My.Settings.SBGUnit = Convert.ToInt32(SS.CB_BGUnit.SelectedValue)
         My.Settings.SBPUnit = Convert.ToInt32(SS.CB_BPUnit.SelectedValue)
