@@ -118,9 +118,9 @@ Public Class BGTests
     End Sub
 
     ''' <summary>
-    ''' The chart's averages with one slot chosen: its SQL reads "MR_Slot =1and MR_Value1", a number
-    ''' followed straight by a word, which Jet takes as the number and then the word. Where the stand-in
-    ''' refuses it, GetData waits at its error message and the time limit in .ci/run ends the run as failed.
+    ''' The chart's averages with one slot chosen: its SQL adds the slot clause before the value
+    ''' range. Where the database refuses that SQL, GetData waits at its error message and the time
+    ''' limit in .ci/run ends the run as failed.
     ''' </summary>
     <Fact>
     Public Sub ChartAveragesKeepOnlyTheChosenSlot()
