@@ -883,7 +883,6 @@ Public Class DownLoadPCLinkLib
         Try
             If connectBaudRateType = TeldaLor.PcLink.Connection.BaudRateType.Unknown Then
                 Dim bRType As BaudRateType = BaudRateType.Unknown
-                Dim arrBg As BaudRateType() = CType([Enum].GetValues(GetType(BaudRateType)), BaudRateType())
                 ' The bound 0 To 0 runs one pass, so only 19200 is tried. The other rates are
                 ' reached only if the bound is widened, and then in the order listed here.
                 For i As Integer = 0 To 0
