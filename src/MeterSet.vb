@@ -385,8 +385,9 @@ Public Class MeterSet
     Private Sub TCB_Meter_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim GD As New GetData()
         Dim nMeterID As String = GD.getMeterID(TCB_Meter.Text)
+        Dim clearMeterID As String = GD.getMeterID(CB_Meter.Text)
 
-        If GD.getMeterUserNo(GD.getMeterID(CB_Meter.Text)) > 1 Then
+        If GD.getMeterUserNo(clearMeterID) > 1 Then
             bMultiUser = True
         Else
             bMultiUser = False
@@ -402,7 +403,7 @@ Public Class MeterSet
             TPB_Next.Visible = False
         End If
 
-        If PublicFunction.IfOfferClearData(GD.getMeterID(CB_Meter.Text)) Then
+        If PublicFunction.IfOfferClearData(clearMeterID) Then
             label8.Text = ""
             label8.Visible = False
             PB_Next.Visible = True
