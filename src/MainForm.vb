@@ -38,7 +38,7 @@ Public Class MainForm
         If (defaultInstance Is Nothing) Then defaultInstance = Me
 
         'Set OriginalCulture property of the MainForm to current culture
-        OriginalCulture = New System.Globalization.CultureInfo(System.Globalization.CultureInfo.CurrentCulture.CompareInfo.Name.ToString, True)
+        OriginalCulture = New System.Globalization.CultureInfo(System.Globalization.CultureInfo.CurrentCulture.CompareInfo.Name, True)
 
     End Sub
 
@@ -68,7 +68,7 @@ Public Class MainForm
             ' Relative paths such as the database path in connStr resolve against the current
             ' directory, so it is pointed at the program folder first. A failure is ignored, and
             ' the database is then looked up under whatever directory was current.
-            System.IO.Directory.SetCurrentDirectory(Application.StartupPath.ToString)
+            System.IO.Directory.SetCurrentDirectory(Application.StartupPath)
         Catch
 
         End Try
@@ -81,18 +81,18 @@ Public Class MainForm
             ' language below comes from the default SLang.
             My.Settings.Default.Reset()
             ' The stored SLang is turned into the culture name that setLocalResource expects.
-            setLocalResource((PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)))
+            setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
             Dim newUser As New AddNewUser(AddNewUser.FType.InitialApp)
             newUser.ShowDialog()
         Else
-            setLocalResource((PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)))
+            setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
         End If
 
         ' setMySetting replaces SLang with the value stored for the user, so the language is
         ' applied again afterwards. Swapping these two lines would leave the UI in the old
         ' language.
         setMySetting()
-        setLocalResource((PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)))
+        setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
 
         REflashCombo()
 
@@ -125,7 +125,6 @@ Public Class MainForm
     '利用取回的 UserID and UserName  新增到 CBox 上
     Public Sub REflashUserName()
         GetUserInfo()
-        Dim GD As New GetData
 
         ' Both combos share myDT, so the same index means the same row in each. That is why the
         ' name combo copies the ID combo's index instead of looking up a value.
@@ -153,7 +152,6 @@ Public Class MainForm
         ' Same binding as REflashUserName, plus a reload of the user's settings, language and
         ' current page.
         GetUserInfo()
-        Dim GD As New GetData
 
         CBox_UserID.DataSource = myDT
         CBox_UserID.DisplayMember = "UP_UserID"
@@ -173,7 +171,7 @@ Public Class MainForm
         Panel2.Controls.Clear()
 
         setMySetting()
-        setLocalResource((PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)))
+        setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
 
         ' The label is AutoSize and its text changes with the language, so the combo is placed 20
         ' px right of the label's new width. Y stays fixed at 48.
@@ -196,7 +194,7 @@ Public Class MainForm
 
         ' Each neutral language maps to one specific culture for number and date formatting, e.g.
         ' "de" becomes "de-DE".
-        Select Case System.Threading.Thread.CurrentThread.CurrentUICulture.Name.ToString
+        Select Case System.Threading.Thread.CurrentThread.CurrentUICulture.Name
             Case "en"
                 newCulture = New System.Globalization.CultureInfo("en-US", True)
 
@@ -259,7 +257,6 @@ Public Class MainForm
 
         Me.Text = rm.GetString("FormTitle")
 
-        MI1_1.LabelStr = rm.GetString("MainForm_MI1_1")
         MI1_1.LabelStr = rm.GetString("MainForm_MI1_1")
         MI2_1.LabelStr = rm.GetString("MainForm_MI2_1")
         MI2_2.LabelStr = rm.GetString("MainForm_MI2_2")
@@ -680,7 +677,7 @@ Public Class MainForm
         My.Settings.Default.Save()
 
         setMySetting()
-        setLocalResource((PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)))
+        setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
 
         CBox_UserName.Location = New Point(LabelPresentUserName.Location.X + LabelPresentUserName.Width + 20, 48)
 
