@@ -200,7 +200,7 @@ Partial Class MainForm
         Me.MI2_3.BackColor = System.Drawing.Color.Transparent
         Me.MI2_3.Location = New System.Drawing.Point(60, 69)
         Me.MI2_3.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
-        Me.MI2_3.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.ThermoDataList
+        Me.MI2_3.ItemType = Teldalor.MenuItem.MenuItemType.ThermoDataList
         Me.MI2_3.Name = "MI2_3"
         Me.MI2_3.Size = New System.Drawing.Size(136, 25)
         Me.MI2_3.TabIndex = 2
@@ -210,7 +210,7 @@ Partial Class MainForm
         Me.MI2_2.BackColor = System.Drawing.Color.Transparent
         Me.MI2_2.Location = New System.Drawing.Point(60, 37)
         Me.MI2_2.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI2_2.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BPDataList
+        Me.MI2_2.ItemType = Teldalor.MenuItem.MenuItemType.BPDataList
         Me.MI2_2.Name = "MI2_2"
         Me.MI2_2.Size = New System.Drawing.Size(136, 25)
         Me.MI2_2.TabIndex = 1
@@ -220,7 +220,7 @@ Partial Class MainForm
         Me.MI2_1.BackColor = System.Drawing.Color.Transparent
         Me.MI2_1.Location = New System.Drawing.Point(60, 6)
         Me.MI2_1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI2_1.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BGDataList
+        Me.MI2_1.ItemType = Teldalor.MenuItem.MenuItemType.BGDataList
         Me.MI2_1.Name = "MI2_1"
         Me.MI2_1.Size = New System.Drawing.Size(136, 25)
         Me.MI2_1.TabIndex = 0
@@ -242,7 +242,7 @@ Partial Class MainForm
         '
         Me.MI1_1.BackColor = System.Drawing.Color.Transparent
         Me.MI1_1.Location = New System.Drawing.Point(60, 17)
-        Me.MI1_1.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.DownLoadData
+        Me.MI1_1.ItemType = Teldalor.MenuItem.MenuItemType.DownLoadData
         Me.MI1_1.Name = "MI1_1"
         Me.MI1_1.Size = New System.Drawing.Size(136, 25)
         Me.MI1_1.TabIndex = 0
@@ -267,7 +267,7 @@ Partial Class MainForm
         Me.MI5_3.BackColor = System.Drawing.Color.Transparent
         Me.MI5_3.Location = New System.Drawing.Point(60, 64)
         Me.MI5_3.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI5_3.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.SetSoftware
+        Me.MI5_3.ItemType = Teldalor.MenuItem.MenuItemType.SetSoftware
         Me.MI5_3.Name = "MI5_3"
         Me.MI5_3.Size = New System.Drawing.Size(136, 25)
         Me.MI5_3.TabIndex = 2
@@ -277,7 +277,7 @@ Partial Class MainForm
         Me.MI5_2.BackColor = System.Drawing.Color.Transparent
         Me.MI5_2.Location = New System.Drawing.Point(60, 34)
         Me.MI5_2.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI5_2.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.SetMeter
+        Me.MI5_2.ItemType = Teldalor.MenuItem.MenuItemType.SetMeter
         Me.MI5_2.Name = "MI5_2"
         Me.MI5_2.Size = New System.Drawing.Size(136, 25)
         Me.MI5_2.TabIndex = 1
@@ -287,7 +287,7 @@ Partial Class MainForm
         Me.MI5_1.BackColor = System.Drawing.Color.Transparent
         Me.MI5_1.Location = New System.Drawing.Point(60, 4)
         Me.MI5_1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI5_1.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.SetUserProfile
+        Me.MI5_1.ItemType = Teldalor.MenuItem.MenuItemType.SetUserProfile
         Me.MI5_1.Name = "MI5_1"
         Me.MI5_1.Size = New System.Drawing.Size(136, 25)
         Me.MI5_1.TabIndex = 0
@@ -322,7 +322,7 @@ Partial Class MainForm
         Me.MI4_3.BackColor = System.Drawing.Color.Transparent
         Me.MI4_3.Location = New System.Drawing.Point(60, 69)
         Me.MI4_3.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI4_3.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.ThermoReport
+        Me.MI4_3.ItemType = Teldalor.MenuItem.MenuItemType.ThermoReport
         Me.MI4_3.Name = "MI4_3"
         Me.MI4_3.Size = New System.Drawing.Size(136, 25)
         Me.MI4_3.TabIndex = 2
@@ -332,7 +332,7 @@ Partial Class MainForm
         Me.MI4_2.BackColor = System.Drawing.Color.Transparent
         Me.MI4_2.Location = New System.Drawing.Point(60, 37)
         Me.MI4_2.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI4_2.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BPReport
+        Me.MI4_2.ItemType = Teldalor.MenuItem.MenuItemType.BPReport
         Me.MI4_2.Name = "MI4_2"
         Me.MI4_2.Size = New System.Drawing.Size(136, 25)
         Me.MI4_2.TabIndex = 1
@@ -342,7 +342,7 @@ Partial Class MainForm
         Me.MI4_1.BackColor = System.Drawing.Color.Transparent
         Me.MI4_1.Location = New System.Drawing.Point(60, 7)
         Me.MI4_1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI4_1.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BGReport
+        Me.MI4_1.ItemType = Teldalor.MenuItem.MenuItemType.BGReport
         Me.MI4_1.Name = "MI4_1"
         Me.MI4_1.Size = New System.Drawing.Size(136, 25)
         Me.MI4_1.TabIndex = 0
@@ -377,7 +377,7 @@ Partial Class MainForm
         Me.MI3_3.BackColor = System.Drawing.Color.Transparent
         Me.MI3_3.Location = New System.Drawing.Point(60, 69)
         Me.MI3_3.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
-        Me.MI3_3.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.ThermoChart
+        Me.MI3_3.ItemType = Teldalor.MenuItem.MenuItemType.ThermoChart
         Me.MI3_3.Name = "MI3_3"
         Me.MI3_3.Size = New System.Drawing.Size(136, 25)
         Me.MI3_3.TabIndex = 2
@@ -387,7 +387,7 @@ Partial Class MainForm
         Me.MI3_2.BackColor = System.Drawing.Color.Transparent
         Me.MI3_2.Location = New System.Drawing.Point(60, 38)
         Me.MI3_2.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI3_2.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BPChar
+        Me.MI3_2.ItemType = Teldalor.MenuItem.MenuItemType.BPChar
         Me.MI3_2.Name = "MI3_2"
         Me.MI3_2.Size = New System.Drawing.Size(136, 25)
         Me.MI3_2.TabIndex = 1
@@ -397,7 +397,7 @@ Partial Class MainForm
         Me.MI3_1.BackColor = System.Drawing.Color.Transparent
         Me.MI3_1.Location = New System.Drawing.Point(60, 7)
         Me.MI3_1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.MI3_1.MenuItem_Renamed = Teldalor.MenuItem.MenuItemType.BGChar
+        Me.MI3_1.ItemType = Teldalor.MenuItem.MenuItemType.BGChar
         Me.MI3_1.Name = "MI3_1"
         Me.MI3_1.Size = New System.Drawing.Size(136, 25)
         Me.MI3_1.TabIndex = 0

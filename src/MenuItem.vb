@@ -20,7 +20,7 @@ Public Class MenuItem
         ThermoReport = 13
     End Enum
 
-    Public Property MenuItem_Renamed As MenuItemType
+    Public Property ItemType As MenuItemType
 
     Public Property LabelStr() As String
         Get
@@ -45,7 +45,7 @@ Public Class MenuItem
     End Sub
 
     Private Sub Label1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.Click
-        MainForm.OpenPanel(MenuItem_Renamed)
+        MainForm.OpenPanel(ItemType)
     End Sub
 
 End Class
