@@ -459,84 +459,84 @@ Public Class MainForm
         ' code, such as the 0 passed on a user switch, leaves the panel empty and P_Panel
         ' unchanged.
         Select Case IType
-            Case 1
+            Case MenuItem.MenuItemType.DownLoadData
                 Dim DownLoadData As New DownLoadData(My.Settings.Default.SUserID)
                 DownLoadData.Width = Panel2.Width
                 DownLoadData.Height = Panel2.Height
                 Panel2.Controls.Add(DownLoadData)
-                P_Panel = 1
-            Case 2
+                P_Panel = MenuItem.MenuItemType.DownLoadData
+            Case MenuItem.MenuItemType.BGDataList
                 Dim BGDataList As New BGDataList(My.Settings.Default.SUserID)
                 BGDataList.Width = Panel2.Width
                 BGDataList.Height = Panel2.Height
                 Panel2.Controls.Add(BGDataList)
-                P_Panel = 2
-            Case 3
+                P_Panel = MenuItem.MenuItemType.BGDataList
+            Case MenuItem.MenuItemType.BGChar
                 Dim BGChartScatter As New BGChartScatter(My.Settings.Default.SUserID)
                 BGChartScatter.Width = Panel2.Width
                 BGChartScatter.Height = Panel2.Height
                 Panel2.Controls.Add(BGChartScatter)
-                P_Panel = 3
-            Case 4
+                P_Panel = MenuItem.MenuItemType.BGChar
+            Case MenuItem.MenuItemType.BGReport
                 Dim BGPrintReport As New BGPrintReport(My.Settings.Default.SUserID)
                 BGPrintReport.Width = Panel2.Width
                 BGPrintReport.Height = Panel2.Height
                 Panel2.Controls.Add(BGPrintReport)
-                P_Panel = 4
-            Case 5
+                P_Panel = MenuItem.MenuItemType.BGReport
+            Case MenuItem.MenuItemType.BPDataList
                 Dim BPDataList As New BPDataList(My.Settings.Default.SUserID)
                 BPDataList.Width = Panel2.Width
                 BPDataList.Height = Panel2.Height
                 Panel2.Controls.Add(BPDataList)
-                P_Panel = 5
-            Case 6
+                P_Panel = MenuItem.MenuItemType.BPDataList
+            Case MenuItem.MenuItemType.BPChar
                 Dim BPChartScatter As New BPChartScatter(My.Settings.Default.SUserID)
                 BPChartScatter.Width = Panel2.Width
                 BPChartScatter.Height = Panel2.Height
                 Panel2.Controls.Add(BPChartScatter)
-                P_Panel = 6
-            Case 7
+                P_Panel = MenuItem.MenuItemType.BPChar
+            Case MenuItem.MenuItemType.BPReport
                 Dim BPPrintReport As New BPPrintReport(My.Settings.Default.SUserID)
                 BPPrintReport.Width = Panel2.Width
                 BPPrintReport.Height = Panel2.Height
                 Panel2.Controls.Add(BPPrintReport)
-                P_Panel = 7
-            Case 8
+                P_Panel = MenuItem.MenuItemType.BPReport
+            Case MenuItem.MenuItemType.SetMeter
                 Dim MeterSet As New MeterSet(My.Settings.Default.SUserID)
                 MeterSet.Width = Panel2.Width
                 MeterSet.Height = Panel2.Height
                 Panel2.Controls.Add(MeterSet)
-                P_Panel = 8
-            Case 9
+                P_Panel = MenuItem.MenuItemType.SetMeter
+            Case MenuItem.MenuItemType.SetSoftware
                 Dim BPSoftwareSet As New SoftwareSet(My.Settings.Default.SUserID, SoftwareSet.SoftwareSetType.Edit)
                 BPSoftwareSet.Width = Panel2.Width
                 BPSoftwareSet.Height = Panel2.Height
                 Panel2.Controls.Add(BPSoftwareSet)
-                P_Panel = 9
-            Case 10
+                P_Panel = MenuItem.MenuItemType.SetSoftware
+            Case MenuItem.MenuItemType.SetUserProfile
                 Dim BPUserProfile As New UserProfile(My.Settings.Default.SUserID, UserProfile.UserProfileType.Edit)
                 BPUserProfile.Width = Panel2.Width
                 BPUserProfile.Height = Panel2.Height
                 Panel2.Controls.Add(BPUserProfile)
-                P_Panel = 10
-            Case 11
+                P_Panel = MenuItem.MenuItemType.SetUserProfile
+            Case MenuItem.MenuItemType.ThermoDataList
                 Dim ThermoDataList As New ThermoDataList(My.Settings.Default.SUserID)
                 ThermoDataList.Width = Panel2.Width
                 ThermoDataList.Height = Panel2.Height
                 Panel2.Controls.Add(ThermoDataList)
-                P_Panel = 11
-            Case 12
+                P_Panel = MenuItem.MenuItemType.ThermoDataList
+            Case MenuItem.MenuItemType.ThermoChart
                 Dim ThermoChartScatter As New ThermoChartScatter(My.Settings.Default.SUserID)
                 ThermoChartScatter.Width = Panel2.Width
                 ThermoChartScatter.Height = Panel2.Height
                 Panel2.Controls.Add(ThermoChartScatter)
-                P_Panel = 12
-            Case 13
+                P_Panel = MenuItem.MenuItemType.ThermoChart
+            Case MenuItem.MenuItemType.ThermoReport
                 Dim ThermoPrintReport As New ThermoPrintReport(My.Settings.Default.SUserID)
                 ThermoPrintReport.Width = Panel2.Width
                 ThermoPrintReport.Height = Panel2.Height
                 Panel2.Controls.Add(ThermoPrintReport)
-                P_Panel = 13
+                P_Panel = MenuItem.MenuItemType.ThermoReport
         End Select
 
         Panel2.Focus()
