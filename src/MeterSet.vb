@@ -138,7 +138,6 @@ Public Class MeterSet
             label8.Visible = True
             PB_Next.Visible = False
         End If
-        '<WF-0172>
         setToolTip()
     End Sub
 
@@ -741,7 +740,6 @@ Public Class MeterSet
     ''' alone.
     ''' </summary>
     Private Sub CB_Meter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        '<WF-0064>
         Dim GD As New GetData()
         isHID = GD.getMeterType(CB_Meter.SelectedIndex + 1)
         CB_Meter_DropDownClosed(Nothing, Nothing)
