@@ -82,10 +82,8 @@ Public Class DownLoadData
     Private Function ifDataExist(ByVal DR As DataRow, ByVal objDB As DBobj) As Boolean
         Dim Command As New OleDb.OleDbCommand
         Dim SQL As String
-        Dim DateCount As Integer
+        Dim ValCount As Integer
         Dim DR1 As OleDb.OleDbDataReader
-
-        Dim DC As New GetData(UserID)
 
         ' OleDb providers bind parameters by position, not by name, so the AddWithValue calls in
         ' each branch must follow the order the placeholders appear in that branch's SQL: user,
@@ -104,14 +102,14 @@ Public Class DownLoadData
                 Command.Parameters.AddWithValue("MR_BGType", DR("MBGType").ToString)
                 SQL = "Select Count(*)   From MResult  Where MR_UserID = @MR_UserID    And MR_Date = @MR_Date    And MR_Time = @MR_Time    And MR_Value1 = @MR_Value1    And MR_BGType = @MR_BGType "
 
-                ' DateCount is fixed at 1, so neither extra clause is added. Glucose rows match on
+                ' ValCount is fixed at 1, so neither extra clause is added. Glucose rows match on
                 ' user, date, time, Value1 and BGType only.
-                DateCount = 1
-                If DateCount > 1 Then
+                ValCount = 1
+                If ValCount > 1 Then
                     SQL = SQL & "   And MR_Value2 = @MR_Value2 "
                 End If
 
-                If DateCount > 2 Then
+                If ValCount > 2 Then
                     SQL = SQL & "   And MR_Value3 = @MR_Value3 "
                 End If
 
@@ -133,14 +131,14 @@ Public Class DownLoadData
                 Command.Parameters.AddWithValue("MR_Value2", Convert.ToInt32(DR("MValue2").ToString))
                 Command.Parameters.AddWithValue("MR_Value3", Convert.ToInt32(DR("MValue3").ToString))
                 SQL = "Select Count(*)   From MResult  Where MR_UserID = @MR_UserID    And MR_Date = @MR_Date    And MR_Time = @MR_Time    And MR_Value1 = @MR_Value1 "
-                ' DateCount is fixed at 3, so blood pressure matches on all three values:
+                ' ValCount is fixed at 3, so blood pressure matches on all three values:
                 ' systolic, diastolic and pulse.
-                DateCount = 3
-                If DateCount > 1 Then
+                ValCount = 3
+                If ValCount > 1 Then
                     SQL = SQL & "   And MR_Value2 = @MR_Value2 "
                 End If
 
-                If DateCount > 2 Then
+                If ValCount > 2 Then
                     SQL = SQL & "   And MR_Value3 = @MR_Value3 "
                 End If
 
@@ -364,7 +362,7 @@ Public Class DownLoadData
         ''-----------------------------------
         Dim GD As New GetData()
         isHID = GD.getMeterType(CB_Meter.SelectedIndex + 1)
-        MeterName = CB_Meter.Text.ToString
+        MeterName = CB_Meter.Text
         DGView1.Visible = False
         CBox1.SelectedIndex = 0
         ' A successful download disables this button. Only PB_Next_Click turns it back on.
@@ -422,7 +420,7 @@ Public Class DownLoadData
             End If
 
             ' ComNo is 0 when auto-detect is ticked, because TB_Com then holds "0".
-            ComNo = Convert.ToInt16(Convert.ToInt32(TB_Com.Text))
+            ComNo = Convert.ToInt16(TB_Com.Text)
 
             ' Settings are written before any port is tried, so a failed connection still leaves
             ' the new meter and port saved.
@@ -436,15 +434,15 @@ Public Class DownLoadData
             Dim iCom As Integer = 0
 
             If ComNo = 0 Then
-                Dim savePort As [String]() = SerialPort.GetPortNames()
+                Dim portNames As String() = SerialPort.GetPortNames()
                 Dim alPort As New List(Of Short)
                 Dim bConPort As Boolean = False
                 alPort.Clear()
 
-                For i = 0 To savePort.Length - 1
+                For i = 0 To portNames.Length - 1
                     ' Strips letters, so "COM12" gives 12. Names with no digits fail TryParse,
                     ' give 0 and are skipped.
-                    Dim result As String = System.Text.RegularExpressions.Regex.Replace(savePort(i), "[^0-9]", "") ''去掉英文字
+                    Dim result As String = System.Text.RegularExpressions.Regex.Replace(portNames(i), "[^0-9]", "") ''去掉英文字
                     Int32.TryParse(result, iCom)
                     If iCom > 0 Then
                         alPort.Add(iCom) '儲存數字資料
@@ -528,7 +526,7 @@ Public Class DownLoadData
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
-            iCount = Convert.ToInt16(Convert.ToInt32(CBox1.Text))
+            iCount = Convert.ToInt16(CBox1.Text)
         End If
 
         ' MeterName is re-read from the stored user setting written by EditUsMeter, replacing the
@@ -778,7 +776,7 @@ Public Class DownLoadData
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
-            Convert.ToInt16(Convert.ToInt32(CBox1.Text))
+            Convert.ToInt16(CBox1.Text)
         End If
 
         ''修改儲存的DataGridView1資料

@@ -217,7 +217,7 @@ Public Class MeterSet
                 End If
             End If
             ' ComNo 0 selects auto-detect below; any other value opens that COM port directly.
-            ComNo = Convert.ToInt16(Convert.ToInt32(TB_Com.Text))
+            ComNo = Convert.ToInt16(TB_Com.Text)
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             Dim result As Integer = 0
@@ -440,29 +440,14 @@ Public Class MeterSet
     End Sub
 
     Private Sub TPB_Next2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim year As Int16
-        Dim month As Int16
-        Dim day As Int16
-        Dim hour As Int16
-        Dim min As Int16
         Dim metertime As DateTime
         Dim Result As Boolean = False
         DLHID = TimeDLHID
         isHID = TimeIsHID
         ' With the system option, the PC's current local time is sent to the meter.
         If RB_SysTime.Checked = True Then
-            year = Convert.ToInt16(Today.Year)
-            month = Convert.ToInt16(Today.Month)
-            day = Convert.ToInt16(Today.Day)
-            hour = Convert.ToInt16(Date.Now.Hour)
-            min = Convert.ToInt16(Date.Now.Minute)
             metertime = DateTime.Now
         Else
-            year = Convert.ToInt16(DTP_Date.Value.Year)
-            month = Convert.ToInt16(DTP_Date.Value.Month)
-            day = Convert.ToInt16(DTP_Date.Value.Day)
-            hour = Convert.ToInt16(DTP_Time.Value.Hour)
-            min = Convert.ToInt16(DTP_Time.Value.Minute)
             ' The typed time joins the picked date with the picked time, seconds included.
             metertime = New DateTime(DTP_Date.Value.Year, DTP_Date.Value.Month, DTP_Date.Value.Day, DTP_Time.Value.Hour, DTP_Time.Value.Minute, DTP_Time.Value.Second)
         End If
@@ -657,7 +642,7 @@ Public Class MeterSet
                     Exit Sub
                 End If
             End If
-            ComNo = Convert.ToInt16(Convert.ToInt32(TTB_Com.Text))
+            ComNo = Convert.ToInt16(TTB_Com.Text)
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             Dim result As Integer = 0
