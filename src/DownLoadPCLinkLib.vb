@@ -251,7 +251,7 @@ Public Class DownLoadPCLinkLib
                         bIsConnected = myMeter.Connect '4243可能為低速鎖定
                     Case "4231" '全合一
                         Dim flag As Boolean = False
-                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, 9600)
+                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, BaudRateType._9600)
                         Try
                             myMeter = TeldaLor.PcLink.Meter.MeterManager.GetConnectedMeter(myRSConn)
                             flag = True
@@ -270,7 +270,7 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                         If Not bIsConnected AndAlso Not flag Then
-                            myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, 19200)
+                            myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, BaudRateType._19200)
                             Try
                                 myMeter = TeldaLor.PcLink.Meter.MeterManager.GetConnectedMeter(myRSConn)
                                 bIsConnected = True
@@ -280,7 +280,7 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                         If Not bIsConnected Then
-                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600)
+                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                             Try
                                 myMeter = New TeldaLor.PcLink.Meter.Td4243(myRSConn, 7, 50, 500, 3)
                                 bIsConnected = myMeter.Connect
@@ -290,11 +290,11 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                     Case "4223" '全合一
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600) '9600
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                         myMeter = New TeldaLor.PcLink.Meter.Td4243(myRSConn, 7, 50, 500, 3)
                         bIsConnected = myMeter.Connect '4223可能為低速鎖定
                     Case "4225" '全合一
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 19200)
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._19200)
                         Try
                             myMeter = New TeldaLor.PcLink.Meter.GenBgmMeter(myRSConn)
                             bIsConnected = myMeter.Connect
@@ -303,7 +303,7 @@ Public Class DownLoadPCLinkLib
                             bIsConnected = False
                         End Try
                         If Not bIsConnected Then
-                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600)
+                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                             myMeter = New TeldaLor.PcLink.Meter.Td4222(myRSConn, 1, 50, 1000, 1)
                             Try
                                 bIsConnected = myMeter.Connect
@@ -313,19 +313,19 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                     Case "4227" '全合一
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600) '9600
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                         myMeter = New TeldaLor.PcLink.Meter.Td4227(myRSConn, 7, 50, 500, 3)
                         bIsConnected = myMeter.Connect
                     Case "4222", "4209", "4207" '全合一
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600) '9600
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                         myMeter = New TeldaLor.PcLink.Meter.Td4222(myRSConn, 1, 50, 1000, 1)
                         bIsConnected = myMeter.Connect
                     Case "4238", "4253", "4255"
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 19200)
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._19200)
                         myMeter = New TeldaLor.PcLink.Meter.GenBgmMeter(myRSConn, 1, 50, 500, 2)
                         bIsConnected = myMeter.Connect
                     Case "3213", "3215" '全合一
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 19200)
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._19200)
                         Try
                             myMeter = New TeldaLor.PcLink.Meter.Record.Td3213(myRSConn, 7, 50, 500, 3)
                             bIsConnected = myMeter.Connect
@@ -334,7 +334,7 @@ Public Class DownLoadPCLinkLib
                             myRSConn.DisconnectMeter()
                         End Try
                         If Not bIsConnected Then
-                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600)
+                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                             Try
                                 myMeter = New TeldaLor.PcLink.Meter.Record.Td3213(myRSConn, 7, 50, 500, 3)
                                 bIsConnected = myMeter.Connect
@@ -344,11 +344,11 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                     Case "3128"
-                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 19200)
+                        myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._19200)
                         myMeter = New TeldaLor.PcLink.Meter.GenBpmMeter(myRSConn)
                         bIsConnected = myMeter.Connect '3128可能為低速鎖定
                     Case "3022", "3018", "3026"
-                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, 19200)
+                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, BaudRateType._19200)
                         Try
                             myMeter = New TeldaLor.PcLink.Meter.GenBpmMeter(myRSConn)
                             bIsConnected = myMeter.Connect
@@ -357,7 +357,7 @@ Public Class DownLoadPCLinkLib
                             bIsConnected = False
                         End Try
                         If Not bIsConnected Then
-                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, 9600)
+                            myRSConn = New TeldaLor.PcLink.Connection.RS232Connection(RS232_COM, BaudRateType._9600)
                             myMeter = New TeldaLor.PcLink.Meter.Td3018_527(myRSConn, 10, 50, 500, 1)
                             Try
                                 bIsConnected = myMeter.Connect
@@ -369,7 +369,7 @@ Public Class DownLoadPCLinkLib
                             End Try
                         End If
                     Case Else
-                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, 19200)
+                        myRSConn = TeldaLor.PcLink.Connection.ConnectionManager.CreateRS232Connection(RS232_COM, BaudRateType._19200)
                         If myRSConn IsNot Nothing Then
                             myMeter = TeldaLor.PcLink.Meter.MeterManager.GetConnectedMeter(myRSConn)
                             bIsConnected = True
