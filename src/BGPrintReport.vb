@@ -336,7 +336,7 @@ Public Class BGPrintReport
         Dim classdt As DataTable = mclass.getBGReportData(bgdatefrom, bgdateto, CType(slot, Int16), Lang, usertarget)
         'Insert data into dataset
         Dim classdt_sub As New GetData()
-        classdt_sub.getUSSMeterName(Me.UserID)
+        classdt_sub.getUSSMeterID(Me.UserID)
         Dim Rounddata As Boolean = True
         For i As Integer = 0 To classdt.Rows.Count - 1
             Dim dr1_1 As DataRow = ds.Tables(1).NewRow

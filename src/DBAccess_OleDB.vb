@@ -98,12 +98,10 @@ Public Class DBAccess_OleDB
 
     Public Function ExecuteScalar(ByVal SQL As String) As String
         Try
-            Dim req As String = ""
             If conn.State <> ConnectionState.Open Then conn.Open()
             Dim cmd As New OleDbCommand(SQL, conn)
             ' No rows gives Nothing here, and a Null field DBNull: both come back as "".
-            req = Convert.ToString(cmd.ExecuteScalar())
-            Return req
+            Return Convert.ToString(cmd.ExecuteScalar())
         Catch ex As Exception
             MsgBox("OleDB:" & ex.Message, MsgBoxStyle.Critical, MainForm.Default.rm.GetString("FormTitle"))
             Return Nothing

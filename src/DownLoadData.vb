@@ -531,7 +531,7 @@ Public Class DownLoadData
 
         ' MeterName is re-read from the stored user setting written by EditUsMeter, replacing the
         ' combo text set in PB_Next_Click.
-        MeterName = GD.getUSSMeterName(UserID)
+        MeterName = GD.getUSSMeterID(UserID)
 
         If GD.getMeterUserNo(MeterName) > 1 Then
             bMulti = True

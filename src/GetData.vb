@@ -214,7 +214,6 @@ Public Class GetData
         Try
 
             Dim db As New DBAccess_OleDB(DataDb)
-            Dim sCount As String = ""
             ' With no matching rows the IIF wrappers give 0 for average, maximum, minimum and
             ' deviation while VCOU is 0. A single reading also gives VSD 0, because StDev needs at
             ' least two values.
@@ -635,7 +634,7 @@ Public Class GetData
     ''' Returns the MeterID of the meter chosen in the user's settings, matched by US_Meter =
     ''' OrderNo. This lookup has no Visible filter.
     ''' </summary>
-    Public Function getUSSMeterName(ByVal UserID As String) As String
+    Public Function getUSSMeterID(ByVal UserID As String) As String
         Try
             Dim db As New DBAccess_OleDB(DataDb)
             Dim strCmd As String = "select MeterID from MeterInfo M, UserSystemSet U where M.OrderNO=U.US_Meter and U.US_UserID=@US_UserID"
@@ -1028,15 +1027,12 @@ Public Class GetData
             ' vXis(i) and vAVG(i) stay paired because index2 advances exactly when a new key
             ' starts. The i-th label therefore always owns the i-th list of values.
             Dim blFirst As Boolean = True
-            Dim iCount As Integer = retData.Rows.Count
-            Dim dataAVG As New List(Of Single)
-            Dim index As Integer = 0, index2 As Integer = 0
+            Dim index2 As Integer = 0
             ' Buckets are built by comparing each row's XAis with the previous row's XAis, so the
             ' query must return rows already ordered by the group key. Equal keys that are not
             ' next to each other split into separate buckets. For example, keys A, A, B, A give
             ' three buckets, A(2), B(1) and A(1), and so three chart points instead of two.
             For Each objRow As DataRow In retData.Rows
-                index = index + 1
                 If blFirst Then
                     ToStr = objRow("XAis").ToString
                     vXis.Add(ToStr)
@@ -1347,7 +1343,6 @@ Public Class GetData
     ''' type, date, slot, threshold and 20..600 filters.
     ''' </summary>
     Public Function getBGReportSTData(ByVal strDate As DateTime, ByVal endDate As DateTime, ByVal slot As Short, ByVal ifAll As Boolean, ByVal T1 As Integer, ByVal T2 As Integer) As DataTable
-        Dim retData As New DataTable
         Try
 
             Dim db As New DBAccess_OleDB(DataDb)
@@ -1445,7 +1440,6 @@ Public Class GetData
         Try
 
             Dim db As New DBAccess_OleDB(DataDb)
-            Dim sCount As String = ""
             Dim sel1 As String = ""
             ' QType picks the column: 1 reads MR_Value1, 2 reads MR_Value2 and 3 reads MR_Value3.
             ' QType 3 takes no thresholds, and only these three values build a query.
@@ -1603,7 +1597,7 @@ Public Class GetData
     ''' without a second query. For example, with the name held by autoid 5, checking autoid 5 gives
     ''' False and checking autoid 7 gives True.
     ''' </summary>
-    Public Function ifUserIDExist2(ByVal userautoid As Integer, ByVal username As String) As Boolean
+    Public Function ifUserNameExist2(ByVal userautoid As Integer, ByVal username As String) As Boolean
         Try
 
             Dim db As New DBAccess_OleDB(DataDb)
@@ -1999,12 +1993,12 @@ Public Class GetData
         Return False
     End Function
 
-    Public Function getMProjCode(ByVal meterID As String) As String
+    Public Function getMProjCode(ByVal autoID As String) As String
         Dim retStr As String = ""
         Dim db As New DBAccess_OleDB(DataDb)
-        ' meterID is used as the MR_AutoID key. A non-numeric value makes Convert.ToInt64 throw,
+        ' autoID is used as the MR_AutoID key. A non-numeric value makes Convert.ToInt64 throw,
         ' and this method has no handler, so the exception reaches the caller.
-        retStr = db.ExecuteScalar("select MR_MProjCode from MResult where MR_AutoID=" & Convert.ToInt64(meterID))
+        retStr = db.ExecuteScalar("select MR_MProjCode from MResult where MR_AutoID=" & Convert.ToInt64(autoID))
         If retStr Is Nothing Then
             retStr = ""
         End If

@@ -249,7 +249,7 @@ Public Class UserProfile
         Dim GD As New GetData
         If TB_Name.Text.Trim = "" Then
             MsgBox(MainForm.rm.GetString("Msg_NotEmpty"),, MainForm.rm.GetString("FormTitle"))
-        ElseIf GD.ifUserIDExist2(AutoID, TB_Name.Text) Then
+        ElseIf GD.ifUserNameExist2(AutoID, TB_Name.Text) Then
             MsgBox(MainForm.rm.GetString("Msg_UserNameExist"),, MainForm.rm.GetString("FormTitle"))
         ElseIf GD.EditUser(getParameters()) > 0 Then
             MsgBox(MainForm.rm.GetString("UserProfile_SaveOK"),, MainForm.rm.GetString("FormTitle"))

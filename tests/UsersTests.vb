@@ -99,9 +99,9 @@ Public Class UsersTests
         Add(Profile("U2", "Bert"))
         Dim gd As New GetData
         Dim annaID As Integer = CInt(gd.getUserDataTable("U1").Rows(0)("UP_AutoID"))
-        Assert.False(gd.ifUserIDExist2(annaID, "Anna"))
-        Assert.False(gd.ifUserIDExist2(annaID, "Carla"))
-        Assert.True(gd.ifUserIDExist2(annaID, "bert "))
+        Assert.False(gd.ifUserNameExist2(annaID, "Anna"))
+        Assert.False(gd.ifUserNameExist2(annaID, "Carla"))
+        Assert.True(gd.ifUserNameExist2(annaID, "bert "))
     End Sub
 
     <Fact>
