@@ -52,15 +52,15 @@ Public Class BGPrintReport
     ''' </summary>
     Public Function getChart() As Byte()
         Try
-            Dim bg_unit As Boolean = True
-            Dim usertarget As Boolean
-            ' A user target is used only when the condition combo value is 5 and RadioButton1 is
+            Dim flagRound As Boolean = True
+            Dim ifAll As Boolean
+            ' All dates are taken only when the condition combo value is 5 and RadioButton1 is
             ' checked. PB_OK_Click repeats this rule, so both copies must stay the same or the
             ' chart and the table will select different readings.
             If CType(BgDataCondition1.ComboBox1.SelectedValue, Integer) = 5 AndAlso BgDataCondition1.RadioButton1.Checked Then
-                usertarget = True
+                ifAll = True
             Else
-                usertarget = False
+                ifAll = False
             End If
             ' Time of day is dropped, so the range runs over whole days from both pickers.
             Dim bgdatefrom As Date = BgDataCondition1.DTP_BGFrom.Value.Date
@@ -93,7 +93,7 @@ Public Class BGPrintReport
                 Case 4 '時段平均
                     scChart.XLabel = getGroupContext(Lang, "chartgroup", 4)
                     '取得血糖資料
-                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MSlot, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MSlot, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     Dim i As Integer = 0
                     Do While i <= (dt.Rows.Count - 1)
                         If i > 0 Then
@@ -113,12 +113,12 @@ Public Class BGPrintReport
                         Dim tagdatetime As String = transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time"))
                         ' The rounding flag comes from each row's MR_MProjCode, so readings in one
                         ' chart can be formatted differently.
-                        bg_unit = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
-                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), bg_unit))
+                        flagRound = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
+                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), flagRound))
                         i = i + 1
                     Loop
                     '取得平均
-                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MSlot, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MSlot, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     i = 0
                     Do While i <= (dt1.Rows.Count - 1)
                         If i > 0 Then
@@ -137,7 +137,7 @@ Public Class BGPrintReport
                 Case 3 '星期平均
                     scChart.XLabel = getGroupContext(Lang, "chartgroup", 3)
                     '取得血糖資料
-                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MWeek, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MWeek, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     Dim i As Integer = 0
                     Do While i <= (dt.Rows.Count - 1)
                         If i > 0 Then
@@ -150,12 +150,12 @@ Public Class BGPrintReport
                             End If
                         End If
                         Dim tagdatetime As String = transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time"))
-                        bg_unit = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
-                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), bg_unit))
+                        flagRound = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
+                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), flagRound))
                         i = i + 1
                     Loop
                     '取得平均
-                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MWeek, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MWeek, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     i = 0
                     Do While i <= (dt1.Rows.Count - 1)
                         If i > 0 Then
@@ -171,7 +171,7 @@ Public Class BGPrintReport
 
                 Case 2 '時刻平均
                     scChart.XLabel = getGroupContext(Lang, "chartgroup", 2)
-                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MTime, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MTime, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     Dim i As Integer = 0
                     Do While i <= (dt.Rows.Count - 1)
                         If i > 0 Then
@@ -181,15 +181,15 @@ Public Class BGPrintReport
                                 For j As Integer = 1 To (CType(dt.Rows(i).Item("XAis"), Int32) - CType(dt.Rows(i - 1).Item("XAis"), Int32) - 1)
                                     Dim ltime As String = ""
                                     Dim ldate As String = CType(dt.Rows(i - 1).Item("XAis"), Int32) + j
-                                    scChart.AddPoint(CType(ldate, String), ltime, 0)
+                                    scChart.AddPoint(ldate, ltime, 0)
                                 Next
                             End If
                         End If
-                        bg_unit = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
-                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time")), chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), bg_unit))
+                        flagRound = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
+                        scChart.AddPoint(dt.Rows(i).Item("XAis").ToString, transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time")), chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), flagRound))
                         i = i + 1
                     Loop
-                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MTime, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MTime, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     i = 0
                     Do While i <= (dt1.Rows.Count - 1)
                         If i > 0 Then
@@ -204,7 +204,7 @@ Public Class BGPrintReport
                     Loop
                 Case 1 '日期平均
                     scChart.XLabel = getGroupContext(Lang, "chartgroup", 1)
-                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     Dim i As Integer = 0
                     Do While i <= (dt.Rows.Count - 1)
                         If i > 0 Then
@@ -218,11 +218,11 @@ Public Class BGPrintReport
                                 Next
                             End If
                         End If
-                        bg_unit = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
-                        scChart.AddPoint(transOSDate(dt.Rows(i).Item("XAis")), transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time")), chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), bg_unit))
+                        flagRound = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
+                        scChart.AddPoint(transOSDate(dt.Rows(i).Item("XAis")), transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time")), chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), flagRound))
                         i = i + 1
                     Loop
-                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     i = 0
                     Do While i <= (dt1.Rows.Count - 1)
                         If i > 0 Then
@@ -237,7 +237,7 @@ Public Class BGPrintReport
                     Loop
                 Case Else '預設為日期
                     scChart.XLabel = getGroupContext(Lang, "chartgroup", 1)
-                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt As DataTable = getdata.getBGChartScatterData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     Dim txtname As String = ""
                     Dim i As Integer = 0
                     Do While i <= (dt.Rows.Count - 1)
@@ -250,12 +250,12 @@ Public Class BGPrintReport
                                 Next
                             End If
                         End If
-                        bg_unit = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
+                        flagRound = getRoundStatus(dt.Rows(i).Item("MR_MProjCode").ToString)
                         Dim tagdatetime As String = transOSDate(dt.Rows(i).Item("MR_Date")) & " " & transOSTime(dt.Rows(i).Item("MR_Time"))
-                        scChart.AddPoint(transOSDate(dt.Rows(i).Item("XAis")), tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), bg_unit))
+                        scChart.AddPoint(transOSDate(dt.Rows(i).Item("XAis")), tagdatetime, chFormValue_BG(CType(dt.Rows(i).Item("MR_Value1"), Single), flagRound))
                         i = i + 1
                     Loop
-                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), usertarget)
+                    Dim dt1 As DataTable = getdata.getBGChartScatterAVGData1(GetData.ChartGroup.MDate, bgdatefrom, bgdateto, Lang, CType(slot, Int16), ifAll)
                     i = 0
                     Do While i <= (dt1.Rows.Count - 1)
                         If i > 0 Then
@@ -321,19 +321,19 @@ Public Class BGPrintReport
         ds.Tables(1).Columns.Add("LI_Context", Type.GetType("System.String"))
         ds.Tables(1).Columns.Add("MR_Note", Type.GetType("System.String"))
         Dim mclass As New GetData(UserID)
-        Dim bgdatefrom As Date = CType(BgDataCondition1.DTP_BGFrom.Value, Date).Date
+        Dim bgdatefrom As Date = BgDataCondition1.DTP_BGFrom.Value.Date
         Dim bgdateto As Date = BgDataCondition1.DTP_BGTo.Value.Date
         Dim slot As Integer = CType(BgDataCondition1.SlotComboBox1.ComboBox1.SelectedValue, Integer)
-        Dim usertarget As Boolean
+        Dim ifAll As Boolean
         If CType(BgDataCondition1.ComboBox1.SelectedValue, Integer) = 5 AndAlso BgDataCondition1.RadioButton1.Checked Then
-            usertarget = True
+            ifAll = True
         Else
-            usertarget = False
+            ifAll = False
         End If
 
-        ' The same range, slot and target flag as the chart are used, so the table and the chart
-        ' cover the same readings.
-        Dim classdt As DataTable = mclass.getBGReportData(bgdatefrom, bgdateto, CType(slot, Int16), Lang, usertarget)
+        ' The same range, slot and all-dates flag as the chart are used, so the table and the
+        ' chart cover the same readings.
+        Dim classdt As DataTable = mclass.getBGReportData(bgdatefrom, bgdateto, CType(slot, Int16), Lang, ifAll)
         'Insert data into dataset
         Dim classdt_sub As New GetData()
         classdt_sub.getUSSMeterID(Me.UserID)
@@ -377,8 +377,8 @@ Public Class BGPrintReport
         ' Setting 1 converts targets with chFormValue_BG, while setting 2 reads them through
         ' getUserTargetF. Any other value sets neither target parameter.
         If My.Settings.SBGUnit = 1 Then
-            Report1.SetParameterValue("UTraget", chFormValue_BG(CType(getUserTarget(Me.UserID, TargetType.UpperTarget), Single)).ToString)
-            Report1.SetParameterValue("LTraget", chFormValue_BG(CType(getUserTarget(Me.UserID, TargetType.LowerTarget), Single)).ToString)
+            Report1.SetParameterValue("UTraget", chFormValue_BG(getUserTarget(Me.UserID, TargetType.UpperTarget)).ToString)
+            Report1.SetParameterValue("LTraget", chFormValue_BG(getUserTarget(Me.UserID, TargetType.LowerTarget)).ToString)
         ElseIf My.Settings.SBGUnit = 2 Then
             Report1.SetParameterValue("UTraget", getUserTargetF(Me.UserID, TargetType.UpperTarget).ToString)
             Report1.SetParameterValue("LTraget", getUserTargetF(Me.UserID, TargetType.LowerTarget).ToString)
@@ -392,7 +392,7 @@ Public Class BGPrintReport
         ' The four statistics calls differ only in their last two arguments. Going by the comments
         ' above each one, (0,0) counts all readings, (U_Hi,0) those above target, (U_Hi,U_Low)
         ' those within and (0,U_Low) those below.
-        Dim statdt As DataTable = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), usertarget, 0, 0)
+        Dim statdt As DataTable = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), ifAll, 0, 0)
         '傳入的該段時間中的血糖總數量N
         Dim N1 As Object = 0
         ' The first row is read without a row count check. An aggregate that comes back DBNull, as
@@ -415,7 +415,7 @@ Public Class BGPrintReport
 
 
         '傳入的該段時間中的所有血糖值高於上標準的數量
-        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), usertarget, U_Hi, 0)
+        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), ifAll, U_Hi, 0)
         Dim N2 As Object = 0
         If Not IsDBNull(statdt.Rows(0).Item("VCOU")) Then N2 = statdt.Rows(0).Item("VCOU")
         'AVGBG2
@@ -432,7 +432,7 @@ Public Class BGPrintReport
         If Not IsDBNull(statdt.Rows(0).Item("VSD")) Then SD2 = CType(statdt.Rows(0).Item("VSD"), Single)
 
         '傳入的該段時間中的所有血糖值介于上下標準間的數量
-        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), usertarget, U_Hi, U_Low)
+        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), ifAll, U_Hi, U_Low)
         Dim N3 As Object = 0
         If Not IsDBNull(statdt.Rows(0).Item("VCOU")) Then N3 = statdt.Rows(0).Item("VCOU")
         'AVGBG3
@@ -449,7 +449,7 @@ Public Class BGPrintReport
         If Not IsDBNull(statdt.Rows(0).Item("VSD")) Then SD3 = CType(statdt.Rows(0).Item("VSD"), Single)
 
         '傳入的該段時間中的所有血糖值介于下標準以下的數量
-        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), usertarget, 0, U_Low)
+        statdt = mclass.getBGReportSTData(bgdatefrom, bgdateto, CType(slot, Int16), ifAll, 0, U_Low)
         Dim N4 As Object = 0
         If Not IsDBNull(statdt.Rows(0).Item("VCOU")) Then N4 = statdt.Rows(0).Item("VCOU")
         'AVGBG4

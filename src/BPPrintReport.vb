@@ -41,27 +41,25 @@ Public Class BPPrintReport
     ''' </summary>
     Private Function getChart() As Byte()
         Try
-            ' FlagDisplayMIndex stays False unless RadioButton1 is checked and ComboBox1 holds 5.
-            Dim FlagDisplayMIndex As Boolean
+            ' ifAllDate stays False unless RadioButton1 is checked and ComboBox1 holds 5.
+            Dim ifAllDate As Boolean
             If Me.BpDataCondition1.RadioButton1.Checked = True Then
                 If CType(Me.BpDataCondition1.ComboBox1.SelectedValue, Integer) = 5 Then
-                    FlagDisplayMIndex = True
+                    ifAllDate = True
                 Else
-                    FlagDisplayMIndex = False
+                    ifAllDate = False
                 End If
             End If
             ' Only the date part is kept for the day range. The time-of-day bounds are taken
             ' separately from DateTimePicker1 and DateTimePicker2.
             Dim BGFrom As Date = Me.BpDataCondition1.DTP_BGFrom.Value.Date
             Dim BGTo As Date = Me.BpDataCondition1.DTP_BGTo.Value.Date
-            Dim FlagDisplayTagIndex As Boolean
-            Dim TagIndex As Integer = -1
-            ' FlagDisplayTagIndex becomes True only when RadioButton3 is checked and ComboBox2
+            Dim ifAllTime As Boolean
+            ' ifAllTime becomes True only when RadioButton3 is checked and ComboBox2
             ' holds 0. Otherwise it stays False.
             If Me.BpDataCondition1.RadioButton3.Checked = True Then
                 If CType(Me.BpDataCondition1.ComboBox2.SelectedValue, Integer) = 0 Then
-                    TagIndex = -1
-                    FlagDisplayTagIndex = True
+                    ifAllTime = True
                 End If
             End If
             Dim MTimeFrom As Date = Me.BpDataCondition1.DateTimePicker1.Value
@@ -102,7 +100,7 @@ Public Class BPPrintReport
                 Case 3
                     testGraph.XLabel = getGroupContext(Me.Lang, "BPChartGroup", 3)
                     '--------畫平均值之前
-                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MWeek, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MWeek, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     Dim tmpAxisX As String
                     Dim tmpAxisVal1 As String
                     For X As Integer = 0 To dtGraph.Rows.Count - 1
@@ -130,7 +128,7 @@ Public Class BPPrintReport
                     '---------------------------------------
                     '
                     '-------畫平均值
-                    Dim AVGdtGraph As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MWeek, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim AVGdtGraph As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MWeek, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     For X As Integer = 0 To AVGdtGraph.Rows.Count - 1
                         If X > 0 Then
                             ' The average series is padded with (0, 0) at the same gaps as the
@@ -149,7 +147,7 @@ Public Class BPPrintReport
                     testGraph.XLabel = getGroupContext(Me.Lang, "BPChartGroup", 2)
 
                     '--------畫平均值之前
-                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MTime, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MTime, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     Dim i As Integer = 0
                     Dim tmpAxisVal1 As String
                     Do While i <= dtGraph.Rows.Count - 1
@@ -174,7 +172,7 @@ Public Class BPPrintReport
                     '---------------------------------------
                     '
                     '-------畫平均值
-                    Dim AVGdtGraph As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MTime, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim AVGdtGraph As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MTime, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     i = 0
                     Do While i <= AVGdtGraph.Rows.Count - 1
 
@@ -195,7 +193,7 @@ Public Class BPPrintReport
                     testGraph.XLabel = getGroupContext(Me.Lang, "BPChartGroup", 1)
 
                     '--------畫平均值之前
-                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MDate, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim dtGraph As DataTable = GraphGetData.getBPChartScatterData1(GetData.ChartGroup.MDate, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     Dim tmpAxisVal1 As String
                     Dim tmpAxisX As Date
                     For I As Integer = 0 To dtGraph.Rows.Count - 1
@@ -217,7 +215,7 @@ Public Class BPPrintReport
                     Next
                     '---------------------------------------
                     '-------畫平均值
-                    Dim AVGCharGrid As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MDate, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+                    Dim AVGCharGrid As DataTable = GraphGetData.getBPChartScatterAVGData1(GetData.ChartGroup.MDate, Me.Lang, BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
                     For a As Integer = 0 To AVGCharGrid.Rows.Count - 1
                         If a > 0 Then
                             ' The same day gap padding as the scatter loop, so the daily averages
@@ -248,9 +246,7 @@ Public Class BPPrintReport
             testGraph.Dia_UTarget = chFormValue_BP(getUserTarget(Me.UserID, TargetType.UpperDiaTarget))
             testGraph.Dia_LTarget = chFormValue_BP(getUserTarget(Me.UserID, TargetType.LowerDiaTarget))
             testGraph.DrawGraph()
-            Dim tmp As Byte() = testGraph.saveGraph
-            testGraph = Nothing
-            Return tmp
+            Return testGraph.saveGraph
         Catch ex As Exception
             ' The report is still built when the chart fails, with no image: PB_OK_Click puts
             ' DBNull in place of the Nothing returned here.
@@ -290,32 +286,30 @@ Public Class BPPrintReport
 
 
         ''依據使用者選項載入資料
-        Dim tmpBGData As New GetData(Me.UserID)
+        Dim tmpBPData As New GetData(Me.UserID)
         ' This filter logic repeats the one in getChart. Both must stay the same so the chart and
         ' the table cover the same readings.
-        Dim FlagDisplayMIndex As Boolean
+        Dim ifAllDate As Boolean
         If Me.BpDataCondition1.RadioButton1.Checked = True Then
             If CType(Me.BpDataCondition1.ComboBox1.SelectedValue, Integer) = 5 Then
-                FlagDisplayMIndex = True
+                ifAllDate = True
             Else
-                FlagDisplayMIndex = False
+                ifAllDate = False
             End If
         End If
         Dim BGFrom As Date = Me.BpDataCondition1.DTP_BGFrom.Value.Date
         Dim BGTo As Date = Me.BpDataCondition1.DTP_BGTo.Value.Date
-        Dim FlagDisplayTagIndex As Boolean
-        Dim TagIndex As Integer = -1
+        Dim ifAllTime As Boolean
         If Me.BpDataCondition1.RadioButton3.Checked = True Then
             If CType(Me.BpDataCondition1.ComboBox2.SelectedValue, Integer) = 0 Then
-                TagIndex = -1
-                FlagDisplayTagIndex = True
+                ifAllTime = True
             End If
         End If
         Dim MTimeFrom As Date = Me.BpDataCondition1.DateTimePicker1.Value
         Dim MTimeTo As Date = Me.BpDataCondition1.DateTimePicker2.Value
         ' The table rows use the same filters as the chart. Only the chart uses the grouping
         ' choice.
-        Dim dt As DataTable = tmpBGData.getBPReportData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+        Dim dt As DataTable = tmpBPData.getBPReportData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
 
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim datarow As DataRow = DataResult.Tables(1).NewRow
@@ -373,70 +367,70 @@ Public Class BPPrintReport
         Dim LBPTarget As Integer = getUserTarget(Me.UserID, TargetType.LowerSysTarget)
         '收縮
         '全部值
-        Dim DtData As DataTable = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, 0, 0, 1)
+        Dim DtData As DataTable = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, 0, 0, 1)
         ' Rows(0) is read directly, so the query must always return one row. A DBNull field, such
         ' as when no reading matches, is shown as 0. Max and Min go through Round4To5 here, while
         ' the average and SD are only converted.
         tmpReportForm.SetParameterValue("S_N1", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("S_AVG1", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("S_AVG1", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("S_Max1", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("S_Min1", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("S_SD1", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("S_SD1", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '高於目標收縮值
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, UBPTarget, 0, 1)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, UBPTarget, 0, 1)
         tmpReportForm.SetParameterValue("S_N2", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("S_AVG2", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("S_AVG2", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("S_Max2", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("S_Min2", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("S_SD2", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("S_SD2", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '界於標準值間
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, UBPTarget, LBPTarget, 1)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, UBPTarget, LBPTarget, 1)
         tmpReportForm.SetParameterValue("S_N3", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("S_AVG3", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("S_AVG3", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("S_Max3", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("S_Min3", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("S_SD3", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("S_SD3", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '低於標準值
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, 0, LBPTarget, 1)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, 0, LBPTarget, 1)
         tmpReportForm.SetParameterValue("S_N4", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("S_AVG4", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("S_AVG4", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("S_Max4", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("S_Min4", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("S_SD4", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("S_SD4", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         ''舒張
         '全部值
         UBPTarget = getUserTarget(Me.UserID, TargetType.UpperDiaTarget)
         LBPTarget = getUserTarget(Me.UserID, TargetType.LowerDiaTarget)
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, 0, 0, 2)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, 0, 0, 2)
         tmpReportForm.SetParameterValue("D_N1", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("D_AVG1", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("D_AVG1", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("D_Max1", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("D_Min1", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("D_SD1", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("D_SD1", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '高於目標舒張值
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, UBPTarget, 0, 2)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, UBPTarget, 0, 2)
         tmpReportForm.SetParameterValue("D_N2", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("D_AVG2", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("D_AVG2", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("D_Max2", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("D_Min2", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("D_SD2", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("D_SD2", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '界於標準值間
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, UBPTarget, LBPTarget, 2)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, UBPTarget, LBPTarget, 2)
         tmpReportForm.SetParameterValue("D_N3", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("D_AVG3", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("D_AVG3", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("D_Max3", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("D_Min3", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("D_SD3", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("D_SD3", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         '低於標準值
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, 0, LBPTarget, 2)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, 0, LBPTarget, 2)
         tmpReportForm.SetParameterValue("D_N4", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
-        tmpReportForm.SetParameterValue("D_AVG4", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG"))))))
+        tmpReportForm.SetParameterValue("D_AVG4", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VAVG")))))
         tmpReportForm.SetParameterValue("D_Max4", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMAX"))))))
         tmpReportForm.SetParameterValue("D_Min4", If(IsDBNull(DtData.Rows(0).Item("VMIN")), 0, Round4To5(chFormValue_BP(CSng(DtData.Rows(0).Item("VMIN"))))))
-        tmpReportForm.SetParameterValue("D_SD4", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, (chFormValue_BP(CSng(DtData.Rows(0).Item("VSD"))))))
+        tmpReportForm.SetParameterValue("D_SD4", If(IsDBNull(DtData.Rows(0).Item("VSD")), 0, chFormValue_BP(CSng(DtData.Rows(0).Item("VSD")))))
         ''心跳
         '全部值
-        DtData = tmpBGData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, 0, 0, 3)
+        DtData = tmpBPData.getBPReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, 0, 0, 3)
         tmpReportForm.SetParameterValue("H_N", If(IsDBNull(DtData.Rows(0).Item("VCOU")), 0, DtData.Rows(0).Item("VCOU")))
         tmpReportForm.SetParameterValue("H_AVG", If(IsDBNull(DtData.Rows(0).Item("VAVG")), 0, DtData.Rows(0).Item("VAVG")))
         tmpReportForm.SetParameterValue("H_Max", If(IsDBNull(DtData.Rows(0).Item("VMAX")), 0, DtData.Rows(0).Item("VMAX")))

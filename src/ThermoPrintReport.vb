@@ -54,9 +54,7 @@ Public Class ThermoPrintReport
                 .ChartColor = Color.MintCream
             End With
             ThermoChartScatter.DrawThermoChart(testGraph, Me.UserID, Me.Lang, Me.BpDataCondition1, CType(Me.BpChartGroupComboBox1.ComboBox1.SelectedValue, Integer))
-            Dim tmp As Byte() = testGraph.saveGraph
-            testGraph = Nothing
-            Return tmp
+            Return testGraph.saveGraph
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return Nothing
@@ -85,13 +83,13 @@ Public Class ThermoPrintReport
 
         ' The same filters as the chart.
         Dim tmpThermoData As New GetData(Me.UserID)
-        Dim FlagDisplayMIndex As Boolean = Me.BpDataCondition1.RadioButton1.Checked AndAlso CType(Me.BpDataCondition1.ComboBox1.SelectedValue, Integer) = 5
-        Dim FlagDisplayTagIndex As Boolean = Me.BpDataCondition1.RadioButton3.Checked AndAlso CType(Me.BpDataCondition1.ComboBox2.SelectedValue, Integer) = 0
+        Dim ifAllDate As Boolean = Me.BpDataCondition1.RadioButton1.Checked AndAlso CType(Me.BpDataCondition1.ComboBox1.SelectedValue, Integer) = 5
+        Dim ifAllTime As Boolean = Me.BpDataCondition1.RadioButton3.Checked AndAlso CType(Me.BpDataCondition1.ComboBox2.SelectedValue, Integer) = 0
         Dim BGFrom As Date = Me.BpDataCondition1.DTP_BGFrom.Value.Date
         Dim BGTo As Date = Me.BpDataCondition1.DTP_BGTo.Value.Date
         Dim MTimeFrom As Date = Me.BpDataCondition1.DateTimePicker1.Value
         Dim MTimeTo As Date = Me.BpDataCondition1.DateTimePicker2.Value
-        Dim dt As DataTable = tmpThermoData.getThermoReportData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex)
+        Dim dt As DataTable = tmpThermoData.getThermoReportData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime)
 
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim datarow As DataRow = DataResult.Tables(1).NewRow
@@ -128,7 +126,7 @@ Public Class ThermoPrintReport
         ' threshold leaves that side open).
         Dim Limits(,) As Single = {{0, 0}, {UThermoTarget, 0}, {UThermoTarget, LThermoTarget}, {0, LThermoTarget}}
         For n As Integer = 1 To 4
-            Dim DtData As DataTable = tmpThermoData.getThermoReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, FlagDisplayMIndex, FlagDisplayTagIndex, Limits(n - 1, 0), Limits(n - 1, 1))
+            Dim DtData As DataTable = tmpThermoData.getThermoReportSTData(BGFrom, BGTo, MTimeFrom, MTimeTo, ifAllDate, ifAllTime, Limits(n - 1, 0), Limits(n - 1, 1))
             Dim row As DataRow = DtData.Rows(0)
             tmpReportForm.SetParameterValue("T_N" & n, row.Item("VCOU"))
             ' With no reading every value is 0, shown as 0 whatever the unit.
