@@ -32,7 +32,7 @@ Public Class BGDataCondition
         setTimeRange(ComboBox1, DTP_BGFrom, DTP_BGTo)
     End Sub
 
-    Private Sub DTP_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTP_BGFrom.CloseUp, DTP_BGTo.CloseUp
+    Private Sub DTP_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTP_BGFrom.CloseUp, DTP_BGTo.CloseUp
         RadioButton2.Checked = True
     End Sub
 

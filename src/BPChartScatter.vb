@@ -20,33 +20,31 @@ Public Class BPChartScatter
 
     Private Sub ApplyChart()
         Cursor = Cursors.WaitCursor
-        Dim tempDateTime As Date
         Dim FromDate, ToDate As Date
-        Dim IsHoliday As Boolean
-        Dim isnValue As Boolean
+        Dim ifAllDate As Boolean
+        Dim ifAllTime As Boolean
         Dim n_from As Date
         Dim n_to As Date
 
-        ' Holiday filtering applies only when RadioButton1 is checked and ComboBox1's value is 5;
-        ' any other combination clears it.
+        ' All dates are taken only when RadioButton1 is checked and ComboBox1's value is 5; any
+        ' other combination clears it.
         If BpDataCondition1.RadioButton1.Checked AndAlso (CInt(BpDataCondition1.ComboBox1.SelectedValue) = 5) Then
-            IsHoliday = True
+            ifAllDate = True
         Else
-            IsHoliday = False
+            ifAllDate = False
         End If
 
         ' The date bounds keep only the date part, while n_from and n_to below keep the full
         ' picker values.
-        tempDateTime = Me.BpDataCondition1.DTP_BGFrom.Value
-        FromDate = tempDateTime.Date
+        FromDate = Me.BpDataCondition1.DTP_BGFrom.Value.Date
         ToDate = Me.BpDataCondition1.DTP_BGTo.Value.Date
         'BpnValue
         If BpDataCondition1.RadioButton3.Checked = True AndAlso CInt(BpDataCondition1.ComboBox2.SelectedValue) = 0 Then
             'nBP
-            isnValue = True
+            ifAllTime = True
         Else
             'BP
-            isnValue = False
+            ifAllTime = False
         End If
         n_from = BpDataCondition1.DateTimePicker1.Value
         n_to = BpDataCondition1.DateTimePicker2.Value
@@ -81,7 +79,7 @@ Public Class BPChartScatter
         Select Case CInt(BpDataCondition1.BpChartGroupComboBox1.ComboBox1.SelectedValue)
             Case 3
                 BP_ScatterAVGChart1.XLabel = getGroupContext(Lang, "BPChartGroup", 3)
-                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
                 ' Filler points get an empty time string, so they carry no reading time.
                 Dim TimeStr As String = ""
                 For idx As Integer = 0 To dt.Rows.Count - 1
@@ -111,7 +109,7 @@ Public Class BPChartScatter
 
                 ' Average points carry no X label and are matched to slots by position, so they
                 ' get the same gap filling as the readings.
-                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MWeek, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
                 For idx As Integer = 0 To dt_avg.Rows.Count - 1
                     If idx > 0 Then
                         If getGroupCde(Lang, "WeekDayName", dt_avg.Rows(idx).Item("XAis").ToString) - getGroupCde(Lang, "WeekDayName", dt_avg.Rows(idx - 1).Item("XAis").ToString) > 1 Then
@@ -129,7 +127,7 @@ Public Class BPChartScatter
 
             Case 2
                 BP_ScatterAVGChart1.XLabel = getGroupContext(Lang, "BPChartGroup", 2)
-                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
 
                 Dim TimeStr As String = ""
                 For idx As Integer = 0 To dt.Rows.Count - 1
@@ -144,7 +142,6 @@ Public Class BPChartScatter
                             Next
                         End If
                     End If
-                    TimeStr = ""
                     TimeStr = transOSDate(dt.Rows(idx).Item("MR_Date")) & " " & transOSTime(dt.Rows(idx).Item("MR_Time"))
 
                     round = getRoundStatus(dt.Rows(idx).Item("MR_MProjCode").ToString())
@@ -153,7 +150,7 @@ Public Class BPChartScatter
                                                     round)), Round4To5(chFormValue_BP(CSng(dt.Rows(idx).Item("MR_Value2")), round)))
 
                 Next
-                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MTime, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
                 For idx As Integer = 0 To dt_avg.Rows.Count - 1
                     If idx > 0 Then
                         If CInt(dt_avg.Rows(idx).Item("XAis")) - CInt(dt_avg.Rows(idx - 1).Item("XAis")) > 1 Then
@@ -170,7 +167,7 @@ Public Class BPChartScatter
 
             Case 1
                 BP_ScatterAVGChart1.XLabel = getGroupContext(Lang, "BPChartGroup", 1)
-                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt = BPChartTable.getBPChartScatterData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
 
                 Dim TimeStr As String = ""
                 For idx As Integer = 0 To dt.Rows.Count - 1
@@ -196,7 +193,7 @@ Public Class BPChartScatter
                                      Round4To5(chFormValue_BP(CSng(dt.Rows(idx).Item("MR_Value1")), _
                                                         round)), Round4To5(chFormValue_BP(CSng(dt.Rows(idx).Item("MR_Value2")), round)))
                 Next
-                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue)
+                dt_avg = BPChartTable.getBPChartScatterAVGData1(GetData.ChartGroup.MDate, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime)
                 For idx As Integer = 0 To dt_avg.Rows.Count - 1
                     If idx > 0 Then
                         If DateDiff(DateInterval.Day, CDate(dt_avg.Rows(idx - 1).Item("XAis")), _

@@ -37,8 +37,8 @@ Public Class ThermoChartScatter
         Dim ThermoChartTable As New GetData(UserID)
         ' All dates when RadioButton1 is checked with range code 5, all times when RadioButton3 is
         ' checked with code 0, as on the blood pressure chart.
-        Dim IsHoliday As Boolean = Cond.RadioButton1.Checked AndAlso CInt(Cond.ComboBox1.SelectedValue) = 5
-        Dim isnValue As Boolean = Cond.RadioButton3.Checked AndAlso CInt(Cond.ComboBox2.SelectedValue) = 0
+        Dim ifAllDate As Boolean = Cond.RadioButton1.Checked AndAlso CInt(Cond.ComboBox1.SelectedValue) = 5
+        Dim ifAllTime As Boolean = Cond.RadioButton3.Checked AndAlso CInt(Cond.ComboBox2.SelectedValue) = 0
         Dim FromDate As Date = Cond.DTP_BGFrom.Value.Date
         Dim ToDate As Date = Cond.DTP_BGTo.Value.Date
         Dim n_from As Date = Cond.DateTimePicker1.Value
@@ -51,9 +51,9 @@ Public Class ThermoChartScatter
             Dim ChartGroup As GetData.ChartGroup = CType(Group - 1, GetData.ChartGroup)
             Chart.XLabel = getGroupContext(Lang, "BPChartGroup", Group)
             BGChartScatter.AddGroupPoints(Chart, ChartGroup, Lang, _
-                ThermoChartTable.getThermoChartScatterData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue), _
+                ThermoChartTable.getThermoChartScatterData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime), _
                 Function(r) ThermoValueTransfer(CSng(r.Item("MR_Value1")) / 10), _
-                ThermoChartTable.getThermoChartScatterAVGData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, IsHoliday, isnValue), _
+                ThermoChartTable.getThermoChartScatterAVGData1(ChartGroup, Lang, FromDate, ToDate, n_from, n_to, ifAllDate, ifAllTime), _
                 Function(r) ThermoValueTransfer(CSng(r.Item("MR_Avg")) / 10))
         End If
 
