@@ -308,7 +308,7 @@ Public Class SoftwareSet
                     My.Settings.SMeter = Convert.ToInt32(CB_Meter.SelectedValue)
                     ' With a single-user meter cb_UserNo has no items, so SelectedIndex is -1 and
                     ' this stores 0, matching the US_UserNo of 0 sent to the database.
-                    My.Settings.SUserNo = Convert.ToInt32(cb_UserNo.SelectedIndex) + 1
+                    My.Settings.SUserNo = cb_UserNo.SelectedIndex + 1
                     My.Settings.SCom = Convert.ToInt32(TB_COM.Text)
                     My.Settings.Save()
 
@@ -373,7 +373,7 @@ Public Class SoftwareSet
                 cb_UserNo.Items.Add(MainForm.rm.GetString("User") & " " & Convert.ToString(i))
             Next
             ' SUserNo is 1-based; a saved 0 gives index -1, which leaves no slot selected.
-            cb_UserNo.SelectedIndex = Convert.ToInt32(My.Settings.SUserNo) - 1
+            cb_UserNo.SelectedIndex = My.Settings.SUserNo - 1
             bMultiUser = True
         Else
             cb_UserNo.Enabled = False
@@ -399,24 +399,21 @@ Public Class SoftwareSet
 
     Private Sub CB_Meter_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Meter.SelectionChangeCommitted
 
-        Dim mhd As GetData
-        mhd = New GetData
-
     End Sub
 
     Private Sub CB_Meter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Meter.SelectedIndexChanged
         Dim mhd As GetData
         mhd = New GetData
 
-        Dim bIsThermo As Boolean = False
+        Dim isHID As Boolean = False
 
         ' Here the meter key is the list position plus one, not SelectedValue.
-        bIsThermo = mhd.getMeterType(CB_Meter.SelectedIndex + 1)
+        isHID = mhd.getMeterType(CB_Meter.SelectedIndex + 1)
 
-        ' Thermometer meters hide the port controls.
-        TB_COM.Visible = Not (bIsThermo)
-        CB_Auto.Visible = Not (bIsThermo)
-        Label4.Visible = Not (bIsThermo)
+        ' HID meters need no port, so the port controls are hidden.
+        TB_COM.Visible = Not (isHID)
+        CB_Auto.Visible = Not (isHID)
+        Label4.Visible = Not (isHID)
 
         ' A failure while building the slot list or loading the picture leaves a blank
         ' LightSteelBlue picture box.
@@ -425,7 +422,7 @@ Public Class SoftwareSet
             cb_UserNo.Items.Clear()
             Dim i As Integer
             Dim n As Integer
-            n = mhd.getMeterUserNo(Convert.ToInt32(CB_Meter.SelectedIndex + 1))
+            n = mhd.getMeterUserNo(CB_Meter.SelectedIndex + 1)
             If n > 1 Then
                 cb_UserNo.Enabled = True
                 For i = 1 To n
@@ -439,7 +436,7 @@ Public Class SoftwareSet
                 bMultiUser = False
             End If
             If PB_MeterPicture.Image IsNot Nothing Then PB_MeterPicture.Image.Dispose()
-            PB_MeterPicture.Image = Image.FromFile("image\" & mhd.getMeterName(Convert.ToInt32(CB_Meter.SelectedIndex + 1)) & ".jpg")
+            PB_MeterPicture.Image = Image.FromFile("image\" & mhd.getMeterName(CB_Meter.SelectedIndex + 1) & ".jpg")
         Catch
             PB_MeterPicture.Image = Nothing
             PB_MeterPicture.BackColor = Color.LightSteelBlue
