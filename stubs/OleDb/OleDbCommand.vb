@@ -61,9 +61,6 @@ Namespace Global.System.Data.OleDb
         Public Property ParameterName As String
         Public Property Value As Object
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal name As String, ByVal value As Object)
             ParameterName = name
             Me.Value = value
